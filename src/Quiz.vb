@@ -1,0 +1,87 @@
+Imports System
+Imports System.Windows.Forms
+
+Module Quiz
+    ''' <summary>
+    ''' Punctuation is stripped and both texts lower-cased so only words count; str1 and str2 keep
+    ''' the originals for display.
+    ''' </summary>
+    Public Sub QuizVerse(ByVal UserVerse As String, ByVal verse As String, ByVal dlg As frmQuizOnVerse)
+        On Error Resume Next
+        Dim str1 As String, str2 As String
+        str1 = UserVerse
+        str2 = verse
+        UserVerse = UserVerse.Replace(":", "")
+        UserVerse = UserVerse.Replace(".", "")
+        UserVerse = UserVerse.Replace(";", "")
+        UserVerse = UserVerse.Replace("!", "")
+        UserVerse = UserVerse.Replace(",", "")
+        UserVerse = UserVerse.Replace("-", "")
+        verse = verse.Replace(":", "")
+        verse = verse.Replace(".", "")
+        verse = verse.Replace(";", "")
+        verse = verse.Replace("!", "")
+        verse = verse.Replace(",", "")
+        verse = verse.Replace("-", "")
+        UserVerse = UserVerse.ToLower
+        verse = verse.ToLower
+        'figure out how many words the verse is and how many the user is.
+        Dim vw() As String, uw() As String
+        Dim cArea() As Char, Correct As Integer, score As Double, perfect As Integer
+        Dim i As Integer, i2 As Integer
+        cArea = (" ")
+        vw = UserVerse.Split(cArea)
+        uw = verse.Split(cArea)
+        Correct = 0
+        ' Each word split from UserVerse scores once if it matches any word of verse; order is
+        ' ignored and a repeated word scores again.
+        For i = 0 To vw.Length - 1
+            For i2 = 0 To uw.Length - 1
+                ' Skill 3 needs an exact word; otherwise a user word found inside a verse word
+                ' counts, e.g. "lo" in "love".
+                If wthSettings.QuizSkill = 3 Then
+                    'exact
+                    If uw(i2) = vw(i) Then
+                        Correct += 1
+                        Exit For
+                    End If
+                Else
+                    If InStr(uw(i2), vw(i), CompareMethod.Text) Then
+                        Correct += 1
+                        Exit For
+                    End If
+                End If
+            Next
+        Next
+
+        score = Nothing
+        Dim a As Double
+        a = Nothing
+        perfect = uw.Length - 1
+        'check for problems before I give an invalid score.
+        If Correct > perfect Then Correct = perfect
+        ' Dividing by word count minus one: an 8-word verse gives perfect 7, so 5 correct scores
+        ' 71%; the clamp above caps it at 100.
+        a = Correct / perfect
+        score = CInt(a * 100)
+        If score < 0 Then score = 0
+        If score > 100 Then score = 100
+        If score < 60 Then
+            MsgBox("You failed!" & vbCrLf & "Your score was " & score & "%", MsgBoxStyle.Critical)
+        Else
+            MsgBox("Congratulations, you passed!" & vbCrLf & "Your score was " & score & "%", MsgBoxStyle.Information)
+        End If
+        If score < 100 Then
+            'display the failed info
+            dlg.Label1.Visible = False
+            dlg.GroupBox1.Visible = True
+            dlg.RichTextBox1.Clear()
+            dlg.RichTextBox1.AppendText("You wrote: " & vbCrLf & "" & str1 & vbCrLf & vbCrLf)
+            dlg.RichTextBox1.AppendText("Complete verse: " & vbCrLf & "" & str2 & vbCrLf)
+            dlg.RichTextBox1.AppendText(vbCrLf & "Your score: " & vbCrLf & "" & score)
+            dlg.Button1.Visible = False
+            dlg.Button4.Text = "Accept"
+            dlg.ShowDialog()
+        End If
+    End Sub
+End Module
