@@ -1,0 +1,7 @@
+Public Class frmCredits
+    Inherits System.Windows.Forms.Form
+
+    Private Sub frmCredits_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Label2.Text = "Version " & Application.ProductVersion
+    End Sub
+End Class
