@@ -33,6 +33,7 @@ Public Class BibleReader
     ''' </summary>
     Public Function GetVerseBounds(ByVal booki As Integer, ByVal chapteri As Integer) As Integer
         On Error Resume Next
+        StartRead(booki)
 
         For i As Integer = 177 To 1 Step -1
             If ReferenceExistsX(booki, chapteri, i) Then
@@ -55,6 +56,7 @@ Public Class BibleReader
     ''' </summary>
     Public Function GetChapterBounds(ByVal book As Integer) As Integer
         On Error Resume Next
+        StartRead(book)
 
         For i As Integer = 150 To 1 Step -1
             If ReferenceExistsX(book, i, 1) Then
@@ -275,6 +277,8 @@ LeaveQuickly:
         Dim RetVal As String
         RetVal = filename & ".index"
         BibleFilename = filename & ".bible"
+        ' The per-book files are built from the whole Bible when they are missing.
+        If IO.File.Exists(IO.Path.GetFullPath(filename & "0.index")) = False Then CreateIndex(filename)
     End Sub
 
     Private Sub CreateIndex(ByVal filename As String)

@@ -243,7 +243,7 @@ Module [Global]
                 f2 = Nothing
             End If
 
-            If IO.File.Exists(Application.StartupPath & "\History.table") = False Then IO.File.Create(Application.StartupPath & "\History.table")
+            If IO.File.Exists(Application.StartupPath & "\History.table") = False Then IO.File.Create(Application.StartupPath & "\History.table").Close()
 
             cf.ProgressBar1.Value = 4
 

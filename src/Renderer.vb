@@ -299,7 +299,7 @@ Public Class Renderer
         frmViewport.ScripContextFont = New Font(wthSettings.TutorScriptureFontName, CSng(wthSettings.TutorScriptureFontSize))
         frmViewport.ScripContextFormt = New StringFormat(StringFormatFlags.LineLimit)
         frmViewport.ScripContextFormt.Alignment = StringAlignment.Center
-        If wthSettings.DrawImages Then frmViewport.BackBitmap = New Bitmap(GetRandomBackdrop)
+        If wthSettings.DrawImages Then frmViewport.BackBitmap = New Bitmap(New MemoryStream(File.ReadAllBytes(GetRandomBackdrop)))
     End Sub
 
     ''' <summary>

@@ -87,7 +87,7 @@ Public Class VerseList
         Public Sub AddVerseCustom(ByVal Book As Integer, ByVal Chapter As Integer, ByVal Verse As Integer, ByVal PassageText As String)
             On Error Resume Next
             If VerseAlreadyExists(Book, Chapter, Verse) = True Then
-                MsgBox(CBible.DisplayReference(Book, Chapter, Verse + 1) & " already exists in your verse list.", MsgBoxStyle.Information)
+                MsgBox(CBible.DisplayReference(Book, Chapter, Verse) & " already exists in your verse list.", MsgBoxStyle.Information)
                 Exit Sub
             End If
             AddVerse()
@@ -95,7 +95,7 @@ Public Class VerseList
             objVerse(LastVerseIndex).ChapterIndex = Chapter
             objVerse(LastVerseIndex).VerseIndex = Verse
             objVerse(LastVerseIndex).Contents = PassageText
-            History.AddVerseHistory(CBible.BooksOfBible(Book) & " " & Chapter & ":" & Verse + 1)
+            History.AddVerseHistory(CBible.BooksOfBible(Book) & " " & Chapter & ":" & Verse)
             HasBeenSaved = False
         End Sub
 

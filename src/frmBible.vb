@@ -257,12 +257,11 @@ Public Class frmBible
         SelectedVerse.VerseIndex = Me.SelectedVerse(0).VerseIndex
 
         If SelectedVerse.ChapterIndex < 1 Then
-            SelectedVerse.ChapterIndex = CBible.GetChapterBounds(SelectedVerse.BookIndex)
             SelectedVerse.BookIndex -= 1
             If SelectedVerse.BookIndex < 1 Then SelectedVerse.BookIndex = 1
+            SelectedVerse.ChapterIndex = CBible.GetChapterBounds(SelectedVerse.BookIndex)
         End If
         DisplayVerse(SelectedVerse.BookIndex, SelectedVerse.ChapterIndex, SelectedVerse.VerseIndex)
-        ListBox1.SelectedIndex = 0
     End Sub
 
     Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevious.Click
@@ -278,9 +277,9 @@ Public Class frmBible
         If SelectedVerse.VerseIndex < 1 Then
             SelectedVerse.ChapterIndex -= 1
             If SelectedVerse.ChapterIndex < 1 Then
-                SelectedVerse.ChapterIndex = CBible.GetChapterBounds(SelectedVerse.BookIndex)
                 SelectedVerse.BookIndex -= 1
                 If SelectedVerse.BookIndex < 1 Then SelectedVerse.BookIndex = 1
+                SelectedVerse.ChapterIndex = CBible.GetChapterBounds(SelectedVerse.BookIndex)
             End If
             SelectedVerse.VerseIndex = CBible.GetVerseBounds(SelectedVerse.BookIndex, SelectedVerse.ChapterIndex)
         End If
@@ -305,7 +304,6 @@ Public Class frmBible
             If SelectedVerse.BookIndex > UBound(CBible.BooksOfBible) Then SelectedVerse.BookIndex = UBound(CBible.BooksOfBible)
         End If
         DisplayVerse(SelectedVerse.BookIndex, SelectedVerse.ChapterIndex, SelectedVerse.VerseIndex)
-        ListBox1.SelectedIndex = 0
     End Sub
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click

@@ -1,0 +1,70 @@
+Public Class BibleTests
+    ''' <summary>Opens the Bible explorer from the main menu and runs act on it, then closes both.</summary>
+    Private Sub InBible(ByVal act As Action(Of frmBible), Optional ByVal after As Action(Of frmMainMenu) = Nothing)
+        Expect(Of frmMainMenu)(Sub(f) f.Button4.PerformClick())
+        Expect(Of frmBible)(Sub(f)
+                                act(f)
+                                f.Button4.PerformClick()
+                            End Sub)
+        Expect(Of frmMainMenu)(Sub(f)
+                                   If after IsNot Nothing Then after(f)
+                                   f.Button3.PerformClick()
+                               End Sub)
+        Run()
+    End Sub
+
+    Private Function Go(ByVal f As frmBible, ByVal ref As String, ByVal button As Button) As String
+        f.ListBox1.Text = ref
+        f.cmdGoVerse.PerformClick()
+        button.PerformClick()
+        Return f.ListBox1.Text
+    End Function
+
+    <Fact>
+    Public Sub AddsTheVerseTypedInTheExplorerToTheList()
+        If RanApart(Me) Then Return
+        Dim shown As String = Nothing, books As Integer, list As String = Nothing
+        InBible(Sub(f)
+                    books = f.treeBible.Nodes.Count
+                    f.ListBox1.Text = "John 3:16"
+                    f.cmdGoVerse.PerformClick()
+                    shown = f.rtfBible.Text
+                    f.Button3.PerformClick()
+                End Sub,
+                Sub(f) list = f.rtfVLst.Text)
+        Assert.Equal(66, books)
+        Assert.Contains("3:16  For God so loved the world", shown)
+        Assert.Contains("(John 3:16)  For God so loved the world", list)
+    End Sub
+
+    <Fact>
+    Public Sub StepsAcrossChapterAndBookEnds()
+        If RanApart(Me) Then Return
+        Dim seen As New List(Of String)
+        InBible(Sub(f)
+                    seen.Add(Go(f, "Genesis 1:31", f.btnNext))
+                    seen.Add(Go(f, "Genesis 2:25", f.btnNext))
+                    seen.Add(Go(f, "Exodus 1:1", f.btnPrevious))
+                    seen.Add(Go(f, "Exodus 1:1", f.btnFirst))
+                    seen.Add(Go(f, "Genesis 1:5", f.btnLast))
+                    seen.Add(Go(f, "Genesis 2:5", f.btnFirst))
+                End Sub)
+        Assert.Equal({"Genesis 2:1", "Exodus 1:1", "Genesis 2:25", "Genesis 2:1", "Genesis 2:5", "Genesis 1:5"}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub RandomVerseShowsOnlyVersesThatExist()
+        If RanApart(Me) Then Return
+        Dim missing As New List(Of String)
+        InBible(Sub(f)
+                    For i = 1 To 40
+                        f.Button6.PerformClick()
+                        Dim ref = f.ListBox1.Text
+                        Dim b = CBible.GetBookFromRef(ref, 0)
+                        CBible.StartRead(b)
+                        If CBible.GetVerseX(b, CBible.GetChapterFromRef(ref), CBible.GetVerseFromRef(ref)) Is Nothing Then missing.Add(ref)
+                    Next
+                End Sub)
+        Assert.Empty(missing)
+    End Sub
+End Class

@@ -1,0 +1,65 @@
+Public Class TutorTests
+    ''' <summary>
+    ''' A list of Genesis 1:1 and 1:3, five words a step, one round, speech and music, a quiz per step
+    ''' when asked;
+    ''' starts the tutor from the main menu and declines to save the list.
+    ''' </summary>
+    Private Sub StartTutor(ByVal quiz As Boolean)
+        Expect(Of frmMainMenu)(Sub(f)
+                                   wthSettings.ShowTest = quiz
+                                   wthSettings.WPS = 5
+                                   wthSettings.WaitTime = 1
+                                   wthSettings.NumberOfRounds = 1
+                                   wthSettings.InfinteRounds = False
+                                   wthSettings.NoSpeech = False
+                                   wthSettings.optionVoiceRate = 10
+                                   wthSettings.optionPlayMidi = True
+                                   wthSettings.DrawImages = True
+                                   CVLst.vlGroup(0).AddVerseByRef(1, 1, 1)
+                                   CVLst.vlGroup(0).AddVerseByRef(1, 1, 3)
+                                   f.Button2.PerformClick()
+                               End Sub)
+        Answer("No")
+    End Sub
+
+    Private Function Spoken() As String()
+        Return Output.ToString().Split({Environment.NewLine}, StringSplitOptions.None).Where(Function(l) l.StartsWith("speak: ")).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ShowsEachVerseAFewWordsAStepWithBackdropMusicAndQuiz()
+        If RanApart(Me) Then Return
+        Dim backdrop As Boolean, quizzes As New List(Of String)
+        StartTutor(quiz:=True)
+        Expect(Of frmViewport)(Sub(f) backdrop = frmViewport.BackBitmap IsNot Nothing, Function() Spoken().Length > 0)
+        For i = 1 To 6
+            Expect(Of frmQuizOnVerse)(Sub(f)
+                                          quizzes.Add(f.Label1.Text)
+                                          f.Button4.PerformClick()
+                                      End Sub)
+        Next
+        Answer("No")
+        Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
+        Run()
+        Dim s = Spoken()
+        Assert.Equal({"speak: Genesis 1 1", "speak: In the "}, s.Take(2))
+        Assert.StartsWith("speak: In the beginning God created the heaven ", s(2))
+        Assert.Contains("speak: Genesis 1 3", s)
+        Assert.True(backdrop)
+        Assert.Contains("music: ", Output.ToString())
+        Assert.Equal("What does Genesis 1:3 say so far?", quizzes(5))
+        Assert.StartsWith("The tutor is finished.", Messages.Last())
+    End Sub
+
+    <Fact>
+    Public Sub AKeySkipsTheVerseAndEscapeEndsTheTutor()
+        If RanApart(Me) Then Return
+        StartTutor(quiz:=False)
+        Expect(Of frmViewport)(Sub(f) Press(f, Keys.Space), Function() Spoken().Contains("speak: In the "))
+        Expect(Of frmViewport)(Sub(f) Press(f, Keys.Escape), Function() Spoken().Contains("speak: Genesis 1 3"))
+        Answer("No")
+        Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
+        Run()
+        Assert.Equal({"speak: Genesis 1 1", "speak: In the ", "speak: Genesis 1 3"}, Spoken())
+    End Sub
+End Class
