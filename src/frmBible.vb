@@ -385,9 +385,9 @@ Public Class frmBible
         MsgBox(strVerse)
         tLoc = 0
 
-        ' Book names are tried in array order from index 0, and the first one found in the window
+        ' Book names are tried in array order from index 1, and the first one found in the window
         ' wins.
-        For I = 0 To UBound(CBible.BooksOfBible)
+        For I = 1 To UBound(CBible.BooksOfBible)
             tLoc = InStr(strVerse, CBible.BooksOfBible(I))
             If Not tLoc = 0 Then
                 tLoc += 1
@@ -403,7 +403,7 @@ Public Class frmBible
             For J = 0 To strVerse.Length - 1
                 If Char.IsNumber(strVerse.Chars(J)) Then
                     If strVerse.Chars(J + 1) = ":" Or strVerse.Chars(J + 2) = ":" Or strVerse.Chars(J + 3) = ":" Then
-                        strVerse = strVerse.Substring(J, 7)
+                        strVerse = CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " " & strVerse.Substring(J, 7)
                         DisplayVerse(SelectedVerse(0).BookIndex, CBible.GetChapterFromRef(strVerse), CBible.GetVerseFromRef(strVerse))
                         Exit For
                     End If

@@ -67,4 +67,42 @@ Public Class BibleTests
                 End Sub)
         Assert.Empty(missing)
     End Sub
+
+    <Fact>
+    Public Sub AClickOnAVerseNumberInTheTextShowsThatVerse()
+        If RanApart(Me) Then Return
+        Dim shown As String = Nothing
+        Expect(Of frmMainMenu)(Sub(f) f.Button4.PerformClick())
+        Expect(Of frmBible)(Sub(f)
+                                f.rtfBible.SelectionStart = f.rtfBible.Text.IndexOf("1:3  ")
+                                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.rtfBible, {EventArgs.Empty})
+                            End Sub)
+        Answer("OK")
+        Expect(Of frmBible)(Sub(f)
+                                shown = f.ListBox1.Text
+                                f.Button4.PerformClick()
+                            End Sub)
+        Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
+        Run()
+        Assert.Equal("Genesis 1:3", shown)
+    End Sub
+
+    <Fact>
+    Public Sub ListensToTheVerseTheChapterOrTheList()
+        If RanApart(Me) Then Return
+        InBible(Sub(f)
+                    CVLst.vlGroup(0).AddVerseByRef(43, 3, 16)
+                    f.ListBox1.Text = "John 3:16"
+                    f.cmdGoVerse.PerformClick()
+                    For Each r In {f.RadioButton2, f.RadioButton1, f.RadioButton3}
+                        r.Checked = True
+                        f.Button2.PerformClick()
+                        f.Button2.PerformClick()
+                    Next
+                End Sub)
+        Dim s = Output.ToString()
+        Assert.Contains("speak: John 3 16 For God so loved", s)
+        Assert.Contains("speak: John chapter 3There was a man of the Pharisees", s)
+        Assert.Contains("speak: John 3, 16    For God so loved", s)
+    End Sub
 End Class
