@@ -105,4 +105,13 @@ Public Class BibleTests
         Assert.Contains("speak: John chapter 3There was a man of the Pharisees", s)
         Assert.Contains("speak: John 3, 16    For God so loved", s)
     End Sub
+
+    <Fact>
+    Public Sub ReadsReferencesWithNumberedBooksAndMissingParts()
+        Dim bible As New BibleReader(IO.Path.Combine(Folder, "kjv", "kjv"))
+        Assert.Equal({62, 2, 3}, {bible.GetBookFromRef("1 John 2:3", 0), bible.GetChapterFromRef("1 John 2:3"), bible.GetVerseFromRef("1 John 2:3")})
+        Assert.Equal({43, 3, 1}, {bible.GetBookFromRef("john 3", 0), bible.GetChapterFromRef("john 3"), bible.GetVerseFromRef("john 3")})
+        Assert.Equal(7, bible.GetBookFromRef("Nowhere 1:1", 7))
+        Assert.Equal({2, 25}, {bible.GetChapterBounds(1), bible.GetVerseBounds(1, 2)})
+    End Sub
 End Class

@@ -109,6 +109,29 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
+    Public Sub QuizBelowTheTopSkillCountsPartWordsAsRight()
+        If RanApart(Me) Then Return
+        Dim results As New List(Of String)
+        For Each skill In {2, 3}
+            Dim level = skill
+            Expect(Of frmMainMenu)(Sub(f)
+                                       wthSettings.QuizSkill = level
+                                       If CVLst.vlGroup(0).objVerse Is Nothing Then CVLst.vlGroup(0).AddVerseByRef(1, 1, 1)
+                                       f.Button1.PerformClick()
+                                   End Sub)
+            Expect(Of frmQuizOnVerse)(Sub(f)
+                                          f.TextBox1.Text = "In the begin God creat the heav and the earth"
+                                          f.Button1.PerformClick()
+                                      End Sub)
+            Answer("OK")
+        Next
+        Expect(Of frmQuizOnVerse)(Sub(f) f.Button4.PerformClick())
+        Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
+        Run()
+        Assert.Equal({"Congratulations, you passed!" & vbCrLf & "Your score was 100%", "Congratulations, you passed!" & vbCrLf & "Your score was 78%"}, Messages.Skip(Messages.Count - 2))
+    End Sub
+
+    <Fact>
     Public Sub HistoryListsVersesOfTheFirstSessionAndOpensTheBibleAtOne()
         If RanApart(Me) Then Return
         IO.File.Delete(IO.Path.Combine(Folder, "History.table"))
