@@ -47,16 +47,20 @@ Public Class MainMenuTests
         Assert.StartsWith("(John 3:16)  For God so loved the world", views(2))
     End Sub
 
-    <Fact>
-    Public Sub AddsACustomVerse()
-        If RanApart(Me) Then Return
-        Dim list As String = Nothing
-        Expect(Of frmMainMenu)(Sub(f) f.Button11.PerformClick())
+    Private Sub TypeCustomVerse()
         Expect(Of frmAdd)(Sub(f)
                               f.txtPassage.Text = "John 3:16"
                               f.rtfPassageText.Text = "For God so loved the world"
                               f.Button1.PerformClick()
                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AddsACustomVerse()
+        If RanApart(Me) Then Return
+        Dim list As String = Nothing
+        Expect(Of frmMainMenu)(Sub(f) f.Button11.PerformClick())
+        TypeCustomVerse()
         Expect(Of frmMainMenu)(Sub(f)
                                    list = String.Join("|", f.lstVerses.Items.Cast(Of String)()) & "|" & f.rtfVLst.Text
                                    f.Button3.PerformClick()
@@ -137,11 +141,7 @@ Public Class MainMenuTests
         IO.File.Delete(IO.Path.Combine(Folder, "History.table"))
         Dim listed As String = Nothing, shown As String = Nothing
         Expect(Of frmMainMenu)(Sub(f) f.Button6.PerformClick())
-        Expect(Of frmAdd)(Sub(f)
-                              f.txtPassage.Text = "John 3:16"
-                              f.rtfPassageText.Text = "For God so loved the world"
-                              f.Button1.PerformClick()
-                          End Sub)
+        TypeCustomVerse()
         Expect(Of frmMainMenu)(Sub(f) f.Button8.PerformClick())
         Expect(Of frmVerseHistory)(Sub(f)
                                        listed = String.Join(", ", f.ListBox1.Items.Cast(Of String)())
