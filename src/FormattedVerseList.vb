@@ -90,7 +90,8 @@ Public Class FormattedVerseList
                     .ReferenceName = CBible.BooksOfBible(Book) & " " & Chapter & ":" & Verse_LowerBound & "-" & Verse_UpperBound
                     For tmpI = Verse_LowerBound To Verse_UpperBound
                         ' A verse missing from oldvlist yields Nothing and adds no text to the
-                        ' range.
+                        ' range. One space goes between one verse's text and the next.
+                        If tmpI > Verse_LowerBound Then objVerses(Vi).Contents &= " "
                         objVerses(Vi).Contents &= GetVerseContents(Book, Chapter, tmpI, oldvlist)
                     Next
                 End If

@@ -226,9 +226,9 @@ Module [Global]
             Dim CBibleFilename As String = wthSettings.BibleFilename
             bmplocation = "kjv\kjv"
             ' BibleFilename is checked as given, so a relative path is resolved against the
-            ' current directory. If the file does not exist, the relative path "kjv\kjv" is used
-            ' instead.
-            If IO.File.Exists(CBibleFilename) = True Then bmplocation = CBibleFilename
+            ' current directory, and handed on without its extension, which BibleReader adds. If
+            ' the file does not exist, the relative path "kjv\kjv" is used instead.
+            If IO.File.Exists(CBibleFilename) = True Then bmplocation = IO.Path.ChangeExtension(CBibleFilename, Nothing)
             CBible = New BibleReader(bmplocation)
             cf.ProgressBar1.Value = 3
             ' CVLst must exist before UpdateVerseListView is called below, because that method
@@ -262,7 +262,7 @@ Module [Global]
             Window_MainMenu.ShowDialog()
         Catch ex As Exception
             If MsgBox(Application.ProductName & " had an error and must now shutdown." & ControlChars.NewLine & "Would you like to report the error?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
-                Process.Start("mailto:bugreport@mail.example?Subject=" & Application.ProductName & " " & Application.ProductVersion & " Error/" & ex.Message & " " & ex.StackTrace)
+                OpenWithDesktop("mailto:bugreport@mail.example?Subject=" & Application.ProductName & " " & Application.ProductVersion & " Error/" & ex.Message & " " & ex.StackTrace)
             End If
         End Try
         Return 0
@@ -299,6 +299,18 @@ Module [Global]
         On Error Resume Next
         ' Disabling the timer ends the wait loop in Pause after the first tick.
         tmr.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Hands a document or an address to the desktop: on Unix to xdg-open, a file path with forward
+    ''' slashes and quoted; elsewhere to the shell.
+    ''' </summary>
+    Public Sub OpenWithDesktop(ByVal target As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & target.Replace("\", "/").Replace("""", "\""") & """")
+        Else
+            Process.Start(target)
+        End If
     End Sub
 
     ''' <summary>

@@ -89,12 +89,12 @@ Module History
         Try
             cmbo.Items.Clear()
             Dim i As Integer
-            ' Walks backwards so the latest verses list first; FindString is a case-insensitive
-            ' prefix match, so an item already starting with this text keeps it out.
+            ' Walks backwards so the latest verses list first; FindStringExact is a
+            ' case-insensitive whole match, so only an item already listed keeps it out.
             For i = HistoryVerse.Length - 1 To 0 Step -1
                 If CStr(HistoryDate(i)) IsNot Nothing Then
                     If CStr(HistoryDate(i)).Length > 1 Then
-                        If cmbo.FindString(HistoryVerse(i)) < 0 Then
+                        If cmbo.FindStringExact(HistoryVerse(i)) < 0 Then
                             cmbo.Items.Add(HistoryVerse(i))
                         End If
                     End If

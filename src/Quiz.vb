@@ -30,8 +30,8 @@ Module Quiz
         Dim cArea() As Char, Correct As Integer, score As Double, perfect As Integer
         Dim i As Integer, i2 As Integer
         cArea = (" ")
-        vw = UserVerse.Split(cArea)
-        uw = verse.Split(cArea)
+        vw = UserVerse.Split(cArea, StringSplitOptions.RemoveEmptyEntries)
+        uw = verse.Split(cArea, StringSplitOptions.RemoveEmptyEntries)
         Correct = 0
         ' Each word split from UserVerse scores once if it matches any word of verse; order is
         ' ignored and a repeated word scores again.
@@ -57,11 +57,11 @@ Module Quiz
         score = Nothing
         Dim a As Double
         a = Nothing
-        perfect = uw.Length - 1
+        perfect = uw.Length
         'check for problems before I give an invalid score.
         If Correct > perfect Then Correct = perfect
-        ' Dividing by word count minus one: an 8-word verse gives perfect 7, so 5 correct scores
-        ' 71%; the clamp above caps it at 100.
+        ' Dividing by the verse's word count: an 8-word verse with 6 correct scores 75%; the clamp
+        ' above caps it at 100.
         a = Correct / perfect
         score = CInt(a * 100)
         If score < 0 Then score = 0

@@ -61,9 +61,9 @@ Public Class Renderer
             ' Infinite rounds means 999 rounds.
             If wthSettings.InfinteRounds = True Then hlrnds = 999
             Do
-                ' With WPS 3, CurrentWord goes -2, 1, 4, 7..., so the first step shows words 0
-                ' through 1.
-                CurrentWord = 0 - (wthSettings.WPS - 1)
+                ' With WPS 3, CurrentWord goes -1, 2, 5, 8..., so the first step shows words 0
+                ' through 2.
+                CurrentWord = -1
                 frmViewport.TextScriptureRefExTEMP = TextScriptureRefEx
                 UpdateContentsRect()
 
@@ -95,9 +95,9 @@ Public Class Renderer
                     Viewport.Redraw(Viewport.CreateGraphics)
                     If wthSettings.NoSpeech = False Then SpeakLib.ChangeRate(TTSSpeed)
 
-                    ' The reference is spoken only while CurrentWord is at most WPS, which is the
+                    ' The reference is spoken only while CurrentWord is below WPS, which is the
                     ' first step of each round.
-                    If CurrentWord <= wthSettings.WPS Then
+                    If CurrentWord < wthSettings.WPS Then
                         If wthSettings.NoSpeech = False Then
                             SpeakLib.VoiceSpeak(SpeechScriptureRef)
                             If frmViewport.UserWantsToSkip Or (Viewport.Visible = False) Then Exit Do
@@ -187,7 +187,7 @@ Public Class Renderer
                         "Would you like to report the error?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
                 Dim subject As String = Application.ProductName & " " & Application.ProductVersion & _
                              " Error/" & ex.Message & " " & ex.StackTrace
-                Process.Start("mailto:bugs@tutor.example?Subject=" & Uri.EscapeDataString(subject))
+                OpenWithDesktop("mailto:bugs@tutor.example?Subject=" & Uri.EscapeDataString(subject))
             End If
         End Try
     End Sub
@@ -211,6 +211,8 @@ Public Class Renderer
         Dim txtFMList() As String
         Do
             Dim FolderPath As String = Application.StartupPath & "\backdrops"
+            ' An images folder that exists is used as given.
+            If Directory.Exists(wthSettings.ImagesDir) Then FolderPath = wthSettings.ImagesDir
             Dim maxindx As Integer = Directory.GetFiles(FolderPath, "*.jpg").Length
             txtFMList = Directory.GetFiles(FolderPath, "*.jpg")
             Randomize()

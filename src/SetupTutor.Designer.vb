@@ -737,7 +737,6 @@ Partial Class SetupTutor
         '
         'Button8
         '
-        Me.Button8.Anchor = (System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right)
         Me.Button8.BackColor = System.Drawing.SystemColors.Control
         Me.Button8.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.Button8.ForeColor = System.Drawing.SystemColors.ControlText
@@ -1007,7 +1006,6 @@ Partial Class SetupTutor
         '
         'Button7
         '
-        Me.Button7.Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right)
         Me.Button7.Location = New System.Drawing.Point(272, 64)
         Me.Button7.Name = "Button7"
         Me.Button7.Size = New System.Drawing.Size(80, 23)

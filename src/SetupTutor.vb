@@ -6,6 +6,11 @@ Public Class SetupTutor
     Inherits System.Windows.Forms.Form
 
     Dim Player As MidiPlayer
+    ''' <summary>
+    ''' wthSettings as the dialog opened it, or as Done or Apply last saved it; closing puts it back,
+    ''' so Cancel discards what the Test buttons changed.
+    ''' </summary>
+    Dim SavedSettings As Options
 
     ''' <summary>
     ''' Apply does the same as Done: it saves and then closes.
@@ -149,9 +154,11 @@ Public Class SetupTutor
         CfgDS.Tables(0).Rows(0).Item(47) = wthSettings.ShadowColor
 
         CfgDS.WriteXml(Application.StartupPath & "\Settings.xml")
+        SavedSettings = wthSettings
     End Sub
     Private Sub SetupTutor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
+        SavedSettings = wthSettings
 
         Dim voice As SpeechLib.ISpeechObjectToken
         Dim SpVoice As New SpeechLib.SpVoice
@@ -232,6 +239,8 @@ Public Class SetupTutor
         lblTutorScriptureFontColor.ForeColor = Color.FromArgb(wthSettings.TutorScriptureFontForeColor)
         PictureBox17.BackColor = Color.FromArgb(wthSettings.TutorScriptureFontForeColor)
 
+        picBackgroundColor.BackColor = Color.FromArgb(wthSettings.BackgroundColor)
+        picShadowColor.BackColor = Color.FromArgb(wthSettings.ShadowColor)
     End Sub
 
     Private Sub chkTips_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -252,17 +261,17 @@ Public Class SetupTutor
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Process.Start("http://download.microsoft.com/download/speechSDK/SDK/5.1/WXP/EN-US/speechsdk51.exe")
+        OpenWithDesktop("http://download.microsoft.com/download/speechSDK/SDK/5.1/WXP/EN-US/speechsdk51.exe")
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        Process.Start("http://download.microsoft.com/download/speechSDK/SDK/5.1/WXP/EN-US/speechsdk51.exe")
+        OpenWithDesktop("http://download.microsoft.com/download/speechSDK/SDK/5.1/WXP/EN-US/speechsdk51.exe")
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error Resume Next
-        ' These change wthSettings at once without writing Settings.xml, and nothing in this form
-        ' restores them if the dialog is cancelled.
+        ' These change wthSettings at once without writing Settings.xml; closing the dialog without
+        ' Done or Apply puts them back.
         wthSettings.optionVoice = Me.lstVoices.SelectedIndex
         wthSettings.optionVoiceRate = Me.trkVoiceStartSpeed.Value
         If Me.opPoorQuality.Checked = True Then
@@ -288,6 +297,7 @@ Public Class SetupTutor
     ''' </summary>
     Private Sub SetupTutor_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         On Error Resume Next
+        wthSettings = SavedSettings
         VoiceSpeakNULL()
         If Not Player Is Nothing Then
             MidiPlayer.StopPlaying(Me)
@@ -301,8 +311,8 @@ Public Class SetupTutor
         MidiPlayer.StopPlaying(Me)
         Player = Nothing
         Player = New MidiPlayer
-        ' Written to wthSettings before playing. Like the test voice settings, it stays changed
-        ' after Cancel.
+        ' Written to wthSettings before playing. Like the test voice settings, it is put back when
+        ' the dialog closes without Done or Apply.
         wthSettings.MusicVolume = TrackBar4.Value
         MidiPlayer.LoadMidiList()
         MidiPlayer.PlayRandomMidi(Me)
@@ -310,7 +320,7 @@ Public Class SetupTutor
     End Sub
 
     Private Sub LinkLabel5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel5.LinkClicked
-        Process.Start("mailto:support@mail.example?Subject=""Re: Word to Heart""")
+        OpenWithDesktop("mailto:support@mail.example?Subject=""Re: Word to Heart""")
     End Sub
 
     Private Sub LinkLabel4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
@@ -459,11 +469,11 @@ Public Class SetupTutor
     End Sub
 
     Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
-        Process.Start("http://www.microsoft.com/directx")
+        OpenWithDesktop("http://www.microsoft.com/directx")
     End Sub
 
     Private Sub LinkLabel4_LinkClicked_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
-        Process.Start("http://bibles.example/bibles.html")
+        OpenWithDesktop("http://bibles.example/bibles.html")
     End Sub
 
     ''' <summary>
@@ -522,7 +532,7 @@ Public Class SetupTutor
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         On Error Resume Next
-        System.Diagnostics.Process.Start(Application.StartupPath + "\Readme.htm")
+        OpenWithDesktop(Application.StartupPath + "\Readme.htm")
     End Sub
 
 End Class

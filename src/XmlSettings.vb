@@ -30,8 +30,9 @@ Module XmlSettings
         wthSettings.FitlerOldWords = CfgDS.Tables(0).Rows(0).Item(15)
         wthSettings.HighlightedVerseFontName = CfgDS.Tables(0).Rows(0).Item(16)
         wthSettings.HighlightedVerseFontSize = CfgDS.Tables(0).Rows(0).Item(17)
-        ' Font styles are fixed in code, so columns 18, 34, 37, 40 and 43 are never read.
-        wthSettings.HighlightedVerseFontStyle = FontStyle.Bold
+        ' Font styles are stored as numbers on first start and as names such as "Italic" by
+        ' SaveOptions; Enum.Parse reads both.
+        wthSettings.HighlightedVerseFontStyle = [Enum].Parse(GetType(FontStyle), CfgDS.Tables(0).Rows(0).Item(18))
         wthSettings.HighlightedVerseForeColor = CfgDS.Tables(0).Rows(0).Item(19)
         wthSettings.TutorRefFontForeColor = CfgDS.Tables(0).Rows(0).Item(20)
         wthSettings.TutorScriptureFontForeColor = CfgDS.Tables(0).Rows(0).Item(21)
@@ -47,17 +48,16 @@ Module XmlSettings
         wthSettings.ResolutionIndex = CfgDS.Tables(0).Rows(0).Item(31)
         wthSettings.TutorRefFontName = CfgDS.Tables(0).Rows(0).Item(32)
         wthSettings.TutorRefFontSize = CfgDS.Tables(0).Rows(0).Item(33)
-        wthSettings.TutorRefFontStyle = FontStyle.Bold
+        wthSettings.TutorRefFontStyle = [Enum].Parse(GetType(FontStyle), CfgDS.Tables(0).Rows(0).Item(34))
         wthSettings.TutorScriptureFontName = CfgDS.Tables(0).Rows(0).Item(35)
         wthSettings.TutorScriptureFontSize = CfgDS.Tables(0).Rows(0).Item(36)
-        wthSettings.TutorScriptureFontStyle = FontStyle.Bold
+        wthSettings.TutorScriptureFontStyle = [Enum].Parse(GetType(FontStyle), CfgDS.Tables(0).Rows(0).Item(37))
         wthSettings.VerseListFontName = CfgDS.Tables(0).Rows(0).Item(38)
         wthSettings.VerseListFontSize = CfgDS.Tables(0).Rows(0).Item(39)
-        ' 0 is FontStyle.Regular.
-        wthSettings.VerseListFontStyle = 0
+        wthSettings.VerseListFontStyle = [Enum].Parse(GetType(FontStyle), CfgDS.Tables(0).Rows(0).Item(40))
         wthSettings.VerseMarkerFontName = CfgDS.Tables(0).Rows(0).Item(41)
         wthSettings.VerseMarkerFontSize = CfgDS.Tables(0).Rows(0).Item(42)
-        wthSettings.VerseMarkerFontStyle = FontStyle.Italic
+        wthSettings.VerseMarkerFontStyle = [Enum].Parse(GetType(FontStyle), CfgDS.Tables(0).Rows(0).Item(43))
         wthSettings.WindowFontName = CfgDS.Tables(0).Rows(0).Item(44)
         wthSettings.WindowFontSize = CfgDS.Tables(0).Rows(0).Item(45)
         wthSettings.BackgroundColor = CfgDS.Tables(0).Rows(0).Item(46)

@@ -97,10 +97,8 @@ Public Class frmBible
                 vStart = rtfBible.Find(CBible.GetVerseX(SelectedVerse(0).BookIndex, SelectedVerse(0).ChapterIndex, SelectedVerse(0).VerseIndex))
                 If vStart < 0 Then vStart = 0
                 rtfBible.SelectionStart = vStart
-                ' The length is one less than the verse text, so the last character keeps its
-                ' previous style; a 30-character verse restyles 29. An empty verse gives -1, which
-                ' is clamped to 0.
-                chapCount = (CBible.GetVerseX(SelectedVerse(0).BookIndex, SelectedVerse(0).ChapterIndex, SelectedVerse(0).VerseIndex).Length - 1)
+                ' The whole verse text, up to its last character, is put back to the normal style.
+                chapCount = CBible.GetVerseX(SelectedVerse(0).BookIndex, SelectedVerse(0).ChapterIndex, SelectedVerse(0).VerseIndex).Length
                 If chapCount < 0 Then chapCount = 0
                 rtfBible.SelectionLength = chapCount
                 rtfBible.SelectionFont = New Font(wthSettings.VerseListFontName, wthSettings.VerseListFontSize, FontStyle.Regular)
@@ -129,7 +127,7 @@ Public Class frmBible
                 vStart = Me.rtfBible.Find(Verse1)
                 If vStart < 0 Then vStart = 0
                 rtfBible.SelectionStart = vStart
-                chapCount = (Verse1.Length - 1)
+                chapCount = Verse1.Length
                 If chapCount < 0 Then chapCount = 0
                 rtfBible.SelectionLength = chapCount
                 rtfBible.SelectionFont = New Font(wthSettings.HighlightedVerseFontName, wthSettings.HighlightedVerseFontSize, FontStyle.Bold)
@@ -142,7 +140,7 @@ Public Class frmBible
                     vStart = Me.rtfBible.Find(Verse1)
                     If vStart < 0 Then vStart = 0
                     rtfBible.SelectionStart = vStart
-                    chapCount = (Verse1.Length - 1)
+                    chapCount = Verse1.Length
                     If chapCount < 0 Then chapCount = 0
                     rtfBible.SelectionLength = chapCount
                     rtfBible.SelectionFont = New Font(wthSettings.HighlightedVerseFontName, wthSettings.HighlightedVerseFontSize, FontStyle.Bold)
@@ -243,8 +241,8 @@ Public Class frmBible
     End Sub
 
     ''' <summary>
-    ''' This steps back one whole chapter, keeping the verse number. Before chapter 1 the book index
-    ''' drops by one, never below 1.
+    ''' This steps back one whole chapter, keeping the verse number, or going to the last verse when
+    ''' the chapter reached has fewer. Before chapter 1 the book index drops by one, never below 1.
     ''' </summary>
     Private Sub btnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFirst.Click
         On Error Resume Next
@@ -261,6 +259,7 @@ Public Class frmBible
             If SelectedVerse.BookIndex < 1 Then SelectedVerse.BookIndex = 1
             SelectedVerse.ChapterIndex = CBible.GetChapterBounds(SelectedVerse.BookIndex)
         End If
+        If SelectedVerse.VerseIndex > CBible.GetVerseBounds(SelectedVerse.BookIndex, SelectedVerse.ChapterIndex) Then SelectedVerse.VerseIndex = CBible.GetVerseBounds(SelectedVerse.BookIndex, SelectedVerse.ChapterIndex)
         DisplayVerse(SelectedVerse.BookIndex, SelectedVerse.ChapterIndex, SelectedVerse.VerseIndex)
     End Sub
 
@@ -287,8 +286,9 @@ Public Class frmBible
     End Sub
 
     ''' <summary>
-    ''' This steps forward one whole chapter, keeping the verse number. Past the last chapter it
-    ''' goes to chapter 1 of the next book and stops at the last book.
+    ''' This steps forward one whole chapter, keeping the verse number, or going to the last verse
+    ''' when the chapter reached has fewer. Past the last chapter it goes to chapter 1 of the next
+    ''' book and stops at the last book.
     ''' </summary>
     Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLast.Click
         On Error Resume Next
@@ -303,6 +303,7 @@ Public Class frmBible
             SelectedVerse.BookIndex += 1
             If SelectedVerse.BookIndex > UBound(CBible.BooksOfBible) Then SelectedVerse.BookIndex = UBound(CBible.BooksOfBible)
         End If
+        If SelectedVerse.VerseIndex > CBible.GetVerseBounds(SelectedVerse.BookIndex, SelectedVerse.ChapterIndex) Then SelectedVerse.VerseIndex = CBible.GetVerseBounds(SelectedVerse.BookIndex, SelectedVerse.ChapterIndex)
         DisplayVerse(SelectedVerse.BookIndex, SelectedVerse.ChapterIndex, SelectedVerse.VerseIndex)
     End Sub
 
@@ -415,7 +416,7 @@ Public Class frmBible
 
     ''' <summary>
     ''' The same parsing as rtfBible_Click, applied to the verse list text, without showing the
-    ''' window text first.
+    ''' window text first; a book name is read from its first letter.
     ''' </summary>
     Private Sub rtfVLst_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtfVLst.Click
         On Error Resume Next
@@ -432,13 +433,13 @@ Public Class frmBible
         If vStart < 0 Then vStart = 0
         vEnd = vPst + 10
         If vEnd > Me.rtfVLst.TextLength Then vEnd = Me.rtfVLst.TextLength
-        strVerse = Me.rtfVLst.Text.Substring(vStart, vEnd - vStart)
+        ' The list's references stand in brackets; the closing one is read as a space.
+        strVerse = Me.rtfVLst.Text.Substring(vStart, vEnd - vStart).Replace(")", " ")
         tLoc = 0
 
-        For I = 0 To UBound(CBible.BooksOfBible)
+        For I = 1 To UBound(CBible.BooksOfBible)
             tLoc = InStr(strVerse, CBible.BooksOfBible(I))
             If Not tLoc = 0 Then
-                tLoc += 1
                 Exit For
             End If
         Next
@@ -449,7 +450,7 @@ Public Class frmBible
             For J = 0 To strVerse.Length - 1
                 If Char.IsNumber(strVerse.Chars(J)) Then
                     If strVerse.Chars(J + 1) = ":" Or strVerse.Chars(J + 2) = ":" Or strVerse.Chars(J + 3) = ":" Then
-                        strVerse = strVerse.Substring(J, 7)
+                        strVerse = CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " " & strVerse.Substring(J, 7)
                         DisplayVerse(SelectedVerse(0).BookIndex, CBible.GetChapterFromRef(strVerse), CBible.GetVerseFromRef(strVerse))
                         Exit For
                     End If

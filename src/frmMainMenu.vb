@@ -175,7 +175,7 @@ redo:
 
     Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
         On Error Resume Next
-        Process.Start(Application.StartupPath & "\Readme.htm")
+        OpenWithDesktop(Application.StartupPath & "\Readme.htm")
     End Sub
 
     Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
@@ -321,7 +321,7 @@ redo:
                 tmp = Nothing
             Case "Help"
                 On Error Resume Next
-                Process.Start(Application.StartupPath & "\Readme.htm")
+                OpenWithDesktop(Application.StartupPath & "\Readme.htm")
         End Select
     End Sub
 
@@ -366,7 +366,7 @@ redo:
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         On Error Resume Next
-        Process.Start(Application.StartupPath & "\Readme.htm")
+        OpenWithDesktop(Application.StartupPath & "\Readme.htm")
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)

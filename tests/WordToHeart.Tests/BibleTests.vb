@@ -48,8 +48,10 @@ Public Class BibleTests
                     seen.Add(Go(f, "Exodus 1:1", f.btnFirst))
                     seen.Add(Go(f, "Genesis 1:5", f.btnLast))
                     seen.Add(Go(f, "Genesis 2:5", f.btnFirst))
+                    seen.Add(Go(f, "Genesis 1:31", f.btnLast))
+                    seen.Add(Go(f, "John 3:36", f.btnFirst))
                 End Sub)
-        Assert.Equal({"Genesis 2:1", "Exodus 1:1", "Genesis 2:25", "Genesis 2:1", "Genesis 2:5", "Genesis 1:5"}, seen)
+        Assert.Equal({"Genesis 2:1", "Exodus 1:1", "Genesis 2:25", "Genesis 2:1", "Genesis 2:5", "Genesis 1:5", "Genesis 2:25", "John 2:25"}, seen)
     End Sub
 
     <Fact>
@@ -68,23 +70,43 @@ Public Class BibleTests
         Assert.Empty(missing)
     End Sub
 
+    ''' <summary>Clicks the box where text stands in it.</summary>
+    Private Sub ClickAt(ByVal box As RichTextBox, ByVal text As String)
+        box.SelectionStart = box.Text.IndexOf(text) + 1
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Whether the last character of this verse's text in the explorer is bold.</summary>
+    Private Function EndsBold(ByVal f As frmBible, ByVal verse As String) As Boolean
+        f.rtfBible.Select(f.rtfBible.Text.IndexOf(verse) + verse.Length - 1, 1)
+        Return f.rtfBible.SelectionFont.Bold
+    End Function
+
     <Fact>
-    Public Sub AClickOnAVerseNumberInTheTextShowsThatVerse()
+    Public Sub ClicksOnReferencesShowTheirVerseHighlightedWhole()
         If RanApart(Me) Then Return
-        Dim shown As String = Nothing
-        Expect(Of frmMainMenu)(Sub(f) f.Button4.PerformClick())
-        Expect(Of frmBible)(Sub(f)
-                                f.rtfBible.SelectionStart = f.rtfBible.Text.IndexOf("1:3  ")
-                                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.rtfBible, {EventArgs.Empty})
-                            End Sub)
+        Dim shown As New List(Of String), bold As New List(Of Boolean)
+        Expect(Of frmMainMenu)(Sub(f)
+                                   CVLst.vlGroup(0).AddVerseByRef(43, 3, 16)
+                                   CVLst.vlGroup(0).AddVerseByRef(43, 1, 10)
+                                   f.Button4.PerformClick()
+                               End Sub)
+        Expect(Of frmBible)(Sub(f) ClickAt(f.rtfBible, "1:3  "))
         Answer("OK")
         Expect(Of frmBible)(Sub(f)
-                                shown = f.ListBox1.Text
+                                shown.Add(f.ListBox1.Text)
+                                bold.Add(EndsBold(f, "the heaven and the earth."))
+                                bold.Add(EndsBold(f, "and there was light."))
+                                ClickAt(f.rtfVLst, "(John 3:16)")
+                                shown.Add(f.ListBox1.Text)
+                                ClickAt(f.rtfVLst, "(1:10)")
+                                shown.Add(f.ListBox1.Text)
                                 f.Button4.PerformClick()
                             End Sub)
         Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
         Run()
-        Assert.Equal("Genesis 1:3", shown)
+        Assert.Equal({"Genesis 1:3", "John 3:16", "John 1:10"}, shown)
+        Assert.Equal({False, True}, bold)
     End Sub
 
     <Fact>

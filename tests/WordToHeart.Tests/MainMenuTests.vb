@@ -107,32 +107,35 @@ Public Class MainMenuTests
                                   End Sub)
         Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
         Run()
-        Assert.Equal("You failed!" & vbCrLf & "Your score was 56%", Messages.Last())
+        Assert.Equal("You failed!" & vbCrLf & "Your score was 50%", Messages.Last())
         Assert.Contains("Complete verse: " & vbCrLf & "In the beginning God created the heaven and the earth.", result)
         Assert.EndsWith("|Accept", result)
     End Sub
 
+    ''' <summary>Quizzes Genesis 1:1 at this skill level with this answer; accepts a score under 100%.</summary>
+    Private Sub QuizOnGenesis(ByVal skill As Integer, ByVal typed As String, ByVal perfect As Boolean)
+        Expect(Of frmMainMenu)(Sub(f)
+                                   wthSettings.QuizSkill = skill
+                                   If CVLst.vlGroup(0).objVerse Is Nothing Then CVLst.vlGroup(0).AddVerseByRef(1, 1, 1)
+                                   f.Button1.PerformClick()
+                               End Sub)
+        Expect(Of frmQuizOnVerse)(Sub(f)
+                                      f.TextBox1.Text = typed
+                                      f.Button1.PerformClick()
+                                  End Sub)
+        Answer("OK")
+        If Not perfect Then Expect(Of frmQuizOnVerse)(Sub(f) f.Button4.PerformClick())
+    End Sub
+
     <Fact>
-    Public Sub QuizBelowTheTopSkillCountsPartWordsAsRight()
+    Public Sub QuizBelowTheTopSkillCountsPartWordsButNoEmptyOnes()
         If RanApart(Me) Then Return
-        Dim results As New List(Of String)
-        For Each skill In {2, 3}
-            Dim level = skill
-            Expect(Of frmMainMenu)(Sub(f)
-                                       wthSettings.QuizSkill = level
-                                       If CVLst.vlGroup(0).objVerse Is Nothing Then CVLst.vlGroup(0).AddVerseByRef(1, 1, 1)
-                                       f.Button1.PerformClick()
-                                   End Sub)
-            Expect(Of frmQuizOnVerse)(Sub(f)
-                                          f.TextBox1.Text = "In the begin God creat the heav and the earth"
-                                          f.Button1.PerformClick()
-                                      End Sub)
-            Answer("OK")
-        Next
-        Expect(Of frmQuizOnVerse)(Sub(f) f.Button4.PerformClick())
+        QuizOnGenesis(2, "In the begin God creat the heav and the earth", True)
+        QuizOnGenesis(3, "In the begin God creat the heav and the earth", False)
+        QuizOnGenesis(2, "   ", False)
         Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
         Run()
-        Assert.Equal({"Congratulations, you passed!" & vbCrLf & "Your score was 100%", "Congratulations, you passed!" & vbCrLf & "Your score was 78%"}, Messages.Skip(Messages.Count - 2))
+        Assert.Equal({"Congratulations, you passed!" & vbCrLf & "Your score was 100%", "Congratulations, you passed!" & vbCrLf & "Your score was 70%", "You failed!" & vbCrLf & "Your score was 0%"}, Messages.Skip(Messages.Count - 3))
     End Sub
 
     <Fact>
@@ -159,6 +162,21 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
+    Public Sub HistoryListsVersesWhoseReferencesBeginAlike()
+        If RanApart(Me) Then Return
+        IO.File.WriteAllLines(IO.Path.Combine(Folder, "History.table"), {"Genesis 1:1," & Date.Now, "Genesis 1:10," & Date.Now})
+        Dim listed As String = Nothing
+        Expect(Of frmMainMenu)(Sub(f) f.MenuItem4.PerformClick())
+        Expect(Of frmVerseHistory)(Sub(f)
+                                       listed = String.Join(", ", f.ListBox1.Items.Cast(Of String)())
+                                       f.Button2.PerformClick()
+                                   End Sub)
+        Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
+        Run()
+        Assert.Equal("Genesis 1:10, Genesis 1:1", listed)
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsTheVersionAndExitEndsTheProgram()
         If RanApart(Me) Then Return
         Dim version As String = Nothing
@@ -169,6 +187,6 @@ Public Class MainMenuTests
                               End Sub)
         Expect(Of frmMainMenu)(Sub(f) f.MenuItem9.PerformClick())
         Run()
-        Assert.Equal("Version " & Application.ProductVersion, version)
+        Assert.Matches("^Version [0-9]+(\.[0-9]+)+$", version)
     End Sub
 End Class

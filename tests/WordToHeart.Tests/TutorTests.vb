@@ -32,7 +32,7 @@ Public Class TutorTests
         Dim backdrop As Boolean, quizzes As New List(Of String)
         StartTutor(quiz:=True)
         Expect(Of frmViewport)(Sub(f) backdrop = frmViewport.BackBitmap IsNot Nothing, Function() Spoken().Length > 0)
-        For i = 1 To 6
+        For i = 1 To 5
             Expect(Of frmQuizOnVerse)(Sub(f)
                                           quizzes.Add(f.Label1.Text)
                                           f.Button4.PerformClick()
@@ -42,12 +42,12 @@ Public Class TutorTests
         Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
         Run()
         Dim s = Spoken()
-        Assert.Equal({"speak: Genesis 1 1", "speak: In the "}, s.Take(2))
+        Assert.Equal({"speak: Genesis 1 1", "speak: In the beginning God created "}, s.Take(2))
         Assert.StartsWith("speak: In the beginning God created the heaven ", s(2))
         Assert.Contains("speak: Genesis 1 3", s)
         Assert.True(backdrop)
         Assert.Contains("music: ", Output.ToString())
-        Assert.Equal("What does Genesis 1:3 say so far?", quizzes(5))
+        Assert.Equal("What does Genesis 1:3 say so far?", quizzes(4))
         Assert.StartsWith("The tutor is finished.", Messages.Last())
     End Sub
 
@@ -55,11 +55,25 @@ Public Class TutorTests
     Public Sub AKeySkipsTheVerseAndEscapeEndsTheTutor()
         If RanApart(Me) Then Return
         StartTutor(quiz:=False)
-        Expect(Of frmViewport)(Sub(f) Press(f, Keys.Space), Function() Spoken().Contains("speak: In the "))
+        Expect(Of frmViewport)(Sub(f) Press(f, Keys.Space), Function() Spoken().Contains("speak: In the beginning God created "))
         Expect(Of frmViewport)(Sub(f) Press(f, Keys.Escape), Function() Spoken().Contains("speak: Genesis 1 3"))
         Answer("No")
         Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
         Run()
-        Assert.Equal({"speak: Genesis 1 1", "speak: In the ", "speak: Genesis 1 3"}, Spoken())
+        Assert.Equal({"speak: Genesis 1 1", "speak: In the beginning God created ", "speak: Genesis 1 3"}, Spoken())
+    End Sub
+
+    <Fact>
+    Public Sub JoinsTheVersesOfARunWithOneSpace()
+        If RanApart(Me) Then Return
+        CBible = New BibleReader(IO.Path.Combine(Folder, "kjv", "kjv"))
+        CVLst = New VerseList
+        CVLst.vlGroup(0).AddVerseByRef(1, 1, 1)
+        CVLst.vlGroup(0).AddVerseByRef(1, 1, 2)
+        Dim run As New FormattedVerseList
+        run.vlGroups(0).AddVerseByRef(1, 1, 1, 1, CVLst, 0)
+        run.vlGroups(0).AddVerseByRef(1, 1, 2, 2, CVLst, 1)
+        Assert.Equal("Genesis 1:1-2", run.vlGroups(0).objVerses(0).ReferenceName)
+        Assert.Equal(CVLst.vlGroup(0).objVerse(0).Contents & " " & CVLst.vlGroup(0).objVerse(1).Contents, run.vlGroups(0).objVerses(0).Contents)
     End Sub
 End Class
