@@ -330,7 +330,7 @@ Public Class SetupTutor
         On Error Resume Next
         Dim opf As New OpenFileDialog
         With opf
-            .Filter = "XML Bibles *.xml|*.xml"
+            .Filter = "Bibles *.bible|*.bible"
             .InitialDirectory = Application.StartupPath
             If (.ShowDialog() = DialogResult.OK) Then
                 ' This stores a full path, while the designer default is the bare name KJV.xml.

@@ -55,10 +55,13 @@ Public Class frmBible
         CVLst.UpdateVerseListView(rtfVLst)
 
         ' Clearing the stored position before the first display keeps it from matching chapter 1
-        ' of book 1, so the whole chapter is drawn instead of only a highlight.
+        ' of book 1, so the whole chapter is drawn instead of only a highlight. A verse displayed
+        ' before Load lost its highlight to ApplyFont, so it is displayed again.
         If PreLoad Then
             SelectedVerse(0) = Nothing
             DisplayVerse(1, 1, 1)
+        Else
+            DisplayVerse(SelectedVerse(0).BookIndex, SelectedVerse(0).ChapterIndex, SelectedVerse(0).VerseIndex)
         End If
     End Sub
 

@@ -142,7 +142,7 @@ Public Class MainMenuTests
     Public Sub HistoryListsVersesOfTheFirstSessionAndOpensTheBibleAtOne()
         If RanApart(Me) Then Return
         IO.File.Delete(IO.Path.Combine(Folder, "History.table"))
-        Dim listed As String = Nothing, shown As String = Nothing
+        Dim listed As String = Nothing, shown As String = Nothing, inView As Boolean, bold As Boolean
         Expect(Of frmMainMenu)(Sub(f) f.Button6.PerformClick())
         TypeCustomVerse()
         Expect(Of frmMainMenu)(Sub(f) f.Button8.PerformClick())
@@ -153,12 +153,17 @@ Public Class MainMenuTests
                                    End Sub)
         Expect(Of frmBible)(Sub(f)
                                 shown = f.ListBox1.Text
+                                Dim verse = f.rtfBible.Text.IndexOf("For God so loved")
+                                inView = f.rtfBible.ClientRectangle.Contains(f.rtfBible.GetPositionFromCharIndex(verse))
+                                f.rtfBible.Select(verse, 1)
+                                bold = f.rtfBible.SelectionFont.Bold
                                 f.Button4.PerformClick()
                             End Sub)
         Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
         Run(firstStart:=True)
         Assert.Equal("John 3:16", listed)
         Assert.Equal("John 3:16", shown)
+        Assert.Equal({True, True}, {inView, bold})
     End Sub
 
     <Fact>
