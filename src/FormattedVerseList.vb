@@ -52,10 +52,10 @@ Public Class FormattedVerseList
                         ' example, an entry for 3:16 takes 3:17 and becomes 3:16-17 with the
                         ' entry's lower bound kept.
                         If (objVerses(i).BookIndex = Book) And (objVerses(i).ChapterIndex = Chapter) And (Verse_UpperBound = objVerses(i).VerseIndex_UpperBound + 1) Then
-                            ' VCount is one counter for the whole group, not per entry. Once it
-                            ' reaches 4 it resets to 0 and the scan continues, so the verse opens
-                            ' a new entry unless a later entry matches.
-                            If VCount < 4 Then 'make verse groups no more than 4
+                            ' An entry that already spans four verses takes no more, and the scan
+                            ' continues, so the verse opens a new entry unless a later entry
+                            ' matches.
+                            If objVerses(i).VerseIndex_UpperBound - objVerses(i).VerseIndex_LowerBound < 3 Then 'make verse groups no more than 4
                                 Verse_LowerBound = objVerses(i).VerseIndex_LowerBound
                                 Vi = i
                                 CreateNewVerse = False

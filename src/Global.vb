@@ -7,8 +7,8 @@ Module [Global]
     Public wthSettings As Options
     Public Viewport As frmViewport
     ''' <summary>
-    ''' Pause and TickTimer share this one timer, so only one Pause can be waiting at a time. A
-    ''' nested Pause replaces it.
+    ''' The timer of the latest Pause. A nested Pause replaces it, while each Pause waits on its own
+    ''' timer, which TickTimer stops.
     ''' </summary>
     Dim tmr As New Timer
     Public TTSSpeed As Integer = 60
@@ -276,15 +276,17 @@ Module [Global]
         'A simple pause function that makes a call to windows. Do not use this in a loop without adding a Application.DoEvents, as it could freeze.
         Try
             tmr = New Timer
+            Dim waiting As Timer = tmr
             tmr.Interval = ms
             tmr.Enabled = True
             tmr.Start()
             ' Adding the handler after Start works because a Windows Forms timer delivers Tick
             ' only when messages are pumped, which happens in the loop below.
             AddHandler tmr.Tick, AddressOf TickTimer
-            While tmr.Enabled = True
+            While waiting.Enabled = True
                 Application.DoEvents()
             End While
+            waiting.Dispose()
             tmr = Nothing
         Catch ex As Exception
             ' An ms below 1 makes the Interval setter throw, which lands here. Thread.Sleep then
@@ -297,8 +299,8 @@ Module [Global]
     Private Sub TickTimer(ByVal sender As Object, ByVal e As EventArgs)
         'A simple little event to stop this madness.
         On Error Resume Next
-        ' Disabling the timer ends the wait loop in Pause after the first tick.
-        tmr.Enabled = False
+        ' Disabling the timer that ticked ends the wait loop of its Pause after the first tick.
+        DirectCast(sender, Timer).Enabled = False
     End Sub
 
     ''' <summary>

@@ -8,6 +8,7 @@ Module History
     Public HistoryVerse() As String
     Public HistoryDate() As String
     Sub InitializeHistory()
+        Dim objReader As IO.StreamReader = Nothing
         Try
             Dim info As String, arrInfo() As String, cArea() As Char
             ' Reset first so a reload replaces the previous contents; with an empty file both
@@ -19,7 +20,7 @@ Module History
                 IO.File.Create(Application.StartupPath & "\History.table").Close()
             End If
             Dim FILE_NAME As String = Application.StartupPath & "\History.table"
-            Dim objReader As New IO.StreamReader(FILE_NAME)
+            objReader = New IO.StreamReader(FILE_NAME)
             cArea = (",")
             Do While objReader.Peek() > -1
                 info = objReader.ReadLine
@@ -41,6 +42,9 @@ Module History
             objReader.Close()
             objReader = Nothing
         Catch
+        Finally
+            ' A line without a comma ends the reading early; the file is still closed.
+            If objReader IsNot Nothing Then objReader.Close()
         End Try
     End Sub
     Sub Clear()
@@ -84,10 +88,10 @@ Module History
         End Try
     End Sub
     Sub LoadVerseHistory(ByVal cmbo As ListBox)
+        cmbo.Items.Clear()
         If HistoryVerse Is Nothing Then Exit Sub
         If HistoryVerse.Length < 1 Then Exit Sub
         Try
-            cmbo.Items.Clear()
             Dim i As Integer
             ' Walks backwards so the latest verses list first; FindStringExact is a
             ' case-insensitive whole match, so only an item already listed keeps it out.

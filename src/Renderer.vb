@@ -71,8 +71,8 @@ Public Class Renderer
                     Dim QzMe As Boolean = wthSettings.ShowTest
                     CurrentWord += wthSettings.WPS
                     ' Clamped to the last index, so the last step can add fewer than WPS words and
-                    ' the inner loop stops there. Split always returns at least one element, so
-                    ' the last index is never negative.
+                    ' the inner loop stops there. A verse with no words gives -1, and its one step
+                    ' shows no words.
                     If CurrentWord > TextScriptureContentsEx.Length - 1 Then CurrentWord = TextScriptureContentsEx.Length - 1
 
                     ' UserWantsToSkip stays True until the clean-up below, so every remaining
@@ -162,6 +162,7 @@ Public Class Renderer
                         If quizbox.ShowDialog = Windows.Forms.DialogResult.OK Then
                             Quiz.QuizVerse(quizbox.TextBox1.Text, frmViewport.TextScriptureContentsExTEMP, quizbox)
                         End If
+                        quizbox.Dispose()
                     End If
 
                 Loop While CurrentWord <> TextScriptureContentsEx.Length - 1
@@ -253,7 +254,7 @@ Public Class Renderer
         Dim ConttHeight As Single = wthSettings.TutorScriptureFontSize
 
         Dim cx As Integer, cy As Integer, rx As Integer, ry As Integer
-        ' A viewport outside the three size classes, e.g. 1280x700, leaves cx, cy, rx and ry at 0.
+        ' A viewport outside the first two size classes, e.g. 1280x700, takes the third.
         If Viewport.Width <= 640 And Viewport.Height <= 480 Then
             cx = 10
             cy = 10
@@ -266,7 +267,7 @@ Public Class Renderer
             cy = 10
             rx = 0
             ry = Viewport.Height - CInt(Contheight + 35)
-        ElseIf Viewport.Width >= 1024 And Viewport.Height >= 768 Then
+        Else
             cx = 10
             cy = 10
             rx = 0
@@ -322,6 +323,7 @@ Public Class Renderer
                 Application.DoEvents()
                 If frmViewport.UserWantsToSkip = True Then tmr.Enabled = False
             Loop
+            tmr.Dispose()
             tmr = Nothing
         Catch ex As System.Exception
             System.Threading.Thread.Sleep(ms)

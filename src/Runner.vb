@@ -21,12 +21,11 @@ Public Class Runner
             ' Each verse gets a newly chosen random song, which is stopped after the verse.
             If wthSettings.optionPlayMidi = True Then MidiPlayer.PlayRandomMidi(Viewport)
 
-            ' Splitting on single spaces turns each extra space into an empty word that still
-            ' takes a reveal slot.
+            ' Splitting on spaces drops the empty words that extra spaces would give.
             Dim cspl(0) As Char 'parses the array by using a blank space character
             cspl(0) = " "
             'if there is a verse linguistic error, these operations will not work (no chapter index, no VerseIndexlower and upper bound)
-            vlst.vlGroups(vlst.LastGroup).objVerses(i).ScriptureText = vlst.vlGroups(vlst.LastGroup).objVerses(i).Contents.Split(cspl)
+            vlst.vlGroups(vlst.LastGroup).objVerses(i).ScriptureText = vlst.vlGroups(vlst.LastGroup).objVerses(i).Contents.Split(cspl, StringSplitOptions.RemoveEmptyEntries)
 
 
             'Renders the VerseList

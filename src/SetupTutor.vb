@@ -28,15 +28,15 @@ Public Class SetupTutor
     End Sub
     ''' <summary>
     ''' Copies every control into wthSettings, then into row 0 of CfgDS, then writes Settings.xml
-    ''' beside the program. On Error Resume Next skips any failing line and runs the rest, so a
-    ''' failed write is not reported.
+    ''' beside the program. On Error Resume Next skips any failing line and runs the rest; a failed
+    ''' write is reported.
     ''' </summary>
     Public Sub SaveOptions()
         On Error Resume Next
         wthSettings.optionPlayMidi = chkPlayMusic.Checked
         ' This is a position in the order of voices on this machine, or -1 when nothing is
-        ' selected. With speech disabled the list is empty, so saving stores -1.
-        wthSettings.optionVoice = Me.lstVoices.SelectedIndex
+        ' selected. With speech disabled the list is empty, and the stored voice is kept.
+        If Me.lstVoices.Items.Count > 0 Then wthSettings.optionVoice = Me.lstVoices.SelectedIndex
         wthSettings.optionVoiceRate = Me.trkVoiceStartSpeed.Value
 
         ' If no option is checked, optionVoiceQuality keeps its previous value.
@@ -153,7 +153,9 @@ Public Class SetupTutor
         CfgDS.Tables(0).Rows(0).Item(46) = wthSettings.BackgroundColor
         CfgDS.Tables(0).Rows(0).Item(47) = wthSettings.ShadowColor
 
+        Err.Clear()
         CfgDS.WriteXml(Application.StartupPath & "\Settings.xml")
+        If Err.Number <> 0 Then MsgBox("Your settings could not be saved:" & vbCrLf & Err.Description, MsgBoxStyle.Critical)
         SavedSettings = wthSettings
     End Sub
     Private Sub SetupTutor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -249,7 +251,7 @@ Public Class SetupTutor
 
     ''' <summary>
     ''' Only the file is removed; the settings in memory are unchanged. File.Delete does not throw
-    ''' for a missing file. Other errors are swallowed and the message is not shown. This button's
+    ''' for a missing file. Other errors are shown instead of the restart message. This button's
     ''' DialogResult is Cancel, so a dialog shown with ShowDialog also closes.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -257,6 +259,7 @@ Public Class SetupTutor
             System.IO.File.Delete(Application.StartupPath & "\Settings.xml")
             MsgBox("You will have to restart Word to Heart to restore the default settings.", MsgBoxStyle.OKOnly + MsgBoxStyle.Information)
         Catch ex As Exception
+            MsgBox("The settings file could not be deleted:" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -272,7 +275,7 @@ Public Class SetupTutor
         On Error Resume Next
         ' These change wthSettings at once without writing Settings.xml; closing the dialog without
         ' Done or Apply puts them back.
-        wthSettings.optionVoice = Me.lstVoices.SelectedIndex
+        If Me.lstVoices.Items.Count > 0 Then wthSettings.optionVoice = Me.lstVoices.SelectedIndex
         wthSettings.optionVoiceRate = Me.trkVoiceStartSpeed.Value
         If Me.opPoorQuality.Checked = True Then
             wthSettings.optionVoiceQuality = 0

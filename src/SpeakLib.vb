@@ -52,7 +52,8 @@ Friend Module SpeakLib
         End If
         'stop talking first
         If Voice.Status.RunningState <> SpeechRunState.SRSEDone Then Voice.Speak("", SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
-        Voice = New SpVoiceClass
+        ' The new voice takes the voice and output format of the settings from SetupSpeech.
+        SetupSpeech()
         Voice.Rate = wthSettings.optionVoiceRate
         ' optionVoice indexes the installed voices; an out-of-range index is skipped by On Error
         ' Resume Next, keeping the default voice.
@@ -81,6 +82,7 @@ Friend Module SpeakLib
             '== stereo 44khz (best quality)
             Voice.AudioOutputStream.Format.Type = SpeechAudioFormatType.SAFT44kHz16BitStereo
         End If
+        Voice.AudioOutputStream = Voice.AudioOutputStream
     End Sub
 
     Public Sub VoiceSetup()

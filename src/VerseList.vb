@@ -210,8 +210,8 @@ nextx2:
             ' new line.
             If x > 0 Then
                 If CVLst.vlGroup(G).objVerse(x).BookIndex = CVLst.vlGroup(G).objVerse(x - 1).BookIndex Then
-                    s = s.Replace(" ", "")
                     s = s.Replace(CBible.BooksOfBible(CVLst.vlGroup(G).objVerse(x).BookIndex), "")
+                    s = s.Replace(" ", "")
                     rtfVLst.AppendText(s + "  " + CVLst.vlGroup(G).objVerse(x).Contents + " ")
                 Else
                     rtfVLst.AppendText(ControlChars.NewLine + s + "  " + CVLst.vlGroup(G).objVerse(x).Contents)
@@ -262,7 +262,10 @@ nextx2:
                 sw.Write("|verse:" & x & "%" & s & "%" & vlGroup(0).objVerse(x).Contents)
             Next x
         Catch ex As Exception
+            ' A failed save keeps the old file name and counts the list as unsaved.
             MsgBox("Could not save verse list.", MsgBoxStyle.Critical)
+            HasBeenSaved = False
+            Exit Sub
         Finally
             If sw IsNot Nothing Then sw.Close()
         End Try
@@ -282,7 +285,7 @@ nextx2:
             sr = New System.IO.StreamReader(filename)
             s = sr.ReadToEnd
         Finally
-            sr.Close()
+            If sr IsNot Nothing Then sr.Close()
             sr = Nothing
         End Try
         Try

@@ -177,6 +177,7 @@ Public Class frmBible
             ' Any failure is shown with its stack trace; the stored position is not updated when
             ' the failure comes before it.
             MsgBox(ex.Message & vbCrLf & ex.StackTrace)
+            CBible.EndRead()
         End Try
     End Sub
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
@@ -394,7 +395,6 @@ Public Class frmBible
         For I = 1 To UBound(CBible.BooksOfBible)
             tLoc = InStr(strVerse, CBible.BooksOfBible(I))
             If Not tLoc = 0 Then
-                tLoc += 1
                 Exit For
             End If
         Next
@@ -407,7 +407,7 @@ Public Class frmBible
             For J = 0 To strVerse.Length - 1
                 If Char.IsNumber(strVerse.Chars(J)) Then
                     If strVerse.Chars(J + 1) = ":" Or strVerse.Chars(J + 2) = ":" Or strVerse.Chars(J + 3) = ":" Then
-                        strVerse = CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " " & strVerse.Substring(J, 7)
+                        strVerse = CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " " & strVerse.Substring(J, Math.Min(7, strVerse.Length - J))
                         DisplayVerse(SelectedVerse(0).BookIndex, CBible.GetChapterFromRef(strVerse), CBible.GetVerseFromRef(strVerse))
                         Exit For
                     End If
@@ -453,7 +453,7 @@ Public Class frmBible
             For J = 0 To strVerse.Length - 1
                 If Char.IsNumber(strVerse.Chars(J)) Then
                     If strVerse.Chars(J + 1) = ":" Or strVerse.Chars(J + 2) = ":" Or strVerse.Chars(J + 3) = ":" Then
-                        strVerse = CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " " & strVerse.Substring(J, 7)
+                        strVerse = CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " " & strVerse.Substring(J, Math.Min(7, strVerse.Length - J))
                         DisplayVerse(SelectedVerse(0).BookIndex, CBible.GetChapterFromRef(strVerse), CBible.GetVerseFromRef(strVerse))
                         Exit For
                     End If
@@ -484,14 +484,17 @@ Public Class frmBible
 
             If CVLst Is Nothing Then
                 MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48)
+                Button2.Text = "Listen"
                 Exit Sub
             End If
             If CVLst.vlGroup Is Nothing Then
                 MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48)
+                Button2.Text = "Listen"
                 Exit Sub
             End If
             If CVLst.vlGroup(0).objVerse Is Nothing Then
                 MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48)
+                Button2.Text = "Listen"
                 Exit Sub
             End If
             For i = 0 To UBound(CVLst.vlGroup(CVLst.LastGroup).objVerse)

@@ -144,6 +144,7 @@ redo:
         If frmQ.ShowDialog() = DialogResult.OK Then
             Quiz.QuizVerse(frmQ.TextBox1.Text, realverse, frmQ)
         End If
+        frmQ.Dispose()
         frmQ = Nothing
         Me.Enabled = True
     End Sub
@@ -276,7 +277,7 @@ redo:
             ' message.
             If .ShowDialog() = DialogResult.OK Then
                 CVLst.Save(.FileName)
-                MsgBox("Verse list saved as:" & vbCrLf & .FileName, 64)
+                If VerseList.HasBeenSaved Then MsgBox("Verse list saved as:" & vbCrLf & .FileName, 64)
             End If
         End With
     End Sub

@@ -97,6 +97,20 @@ Public Class BibleTests
                                 shown.Add(f.ListBox1.Text)
                                 bold.Add(EndsBold(f, "the heaven and the earth."))
                                 bold.Add(EndsBold(f, "and there was light."))
+                                f.ListBox1.Text = "Ezra 1:1"
+                                f.cmdGoVerse.PerformClick()
+                                ClickAt(f.rtfBible, "Jeremiah")
+                            End Sub)
+        Answer("OK")
+        Expect(Of frmBible)(Sub(f)
+                                shown.Add(f.ListBox1.Text)
+                                f.ListBox1.Text = "Genesis 1:1"
+                                f.cmdGoVerse.PerformClick()
+                                ClickAt(f.rtfBible, "ight.  1:4")
+                            End Sub)
+        Answer("OK")
+        Expect(Of frmBible)(Sub(f)
+                                shown.Add(f.ListBox1.Text)
                                 ClickAt(f.rtfVLst, "(John 3:16)")
                                 shown.Add(f.ListBox1.Text)
                                 ClickAt(f.rtfVLst, "(1:10)")
@@ -105,7 +119,7 @@ Public Class BibleTests
                             End Sub)
         Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
         Run()
-        Assert.Equal({"Genesis 1:3", "John 3:16", "John 1:10"}, shown)
+        Assert.Equal({"Genesis 1:3", "Jeremiah 1:1", "Genesis 1:4", "John 3:16", "John 1:10"}, shown)
         Assert.Equal({False, True}, bold)
     End Sub
 

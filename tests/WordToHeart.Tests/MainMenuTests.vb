@@ -19,6 +19,7 @@ Public Class MainMenuTests
         If RanApart(Me) Then Return
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "wth-test.vrs")
         IO.File.Delete(file)
+        IO.File.Delete(file & ".empty")
         Dim views As New List(Of String)
         Expect(Of frmMainMenu)(Sub(f)
                                    CVLst.vlGroup(0).AddVerseByRef(1, 1, 1)
@@ -30,8 +31,11 @@ Public Class MainMenuTests
         Expect(Of frmMainMenu)(Sub(f)
                                    Toolbar(f, "New")
                                    views.Add(f.rtfVLst.Text)
-                                   Toolbar(f, "Open")
+                                   Toolbar(f, "Save")
                                End Sub)
+        ChooseFile(file & ".empty")
+        Answer("OK")
+        Expect(Of frmMainMenu)(Sub(f) Toolbar(f, "Open"))
         ChooseFile(file)
         Expect(Of frmMainMenu)(Sub(f)
                                    views.Add(String.Join(", ", f.lstVerses.Items.Cast(Of String)()))
@@ -41,7 +45,7 @@ Public Class MainMenuTests
                                    f.Button3.PerformClick()
                                End Sub)
         Run()
-        Assert.Equal("Verse list saved as:" & vbCrLf & file, Messages.Last())
+        Assert.Equal({"Verse list saved as:" & vbCrLf & file, "Could not save verse list."}, Messages.Skip(Messages.Count - 2))
         Assert.Equal("(The verse list is empty.)", views(0))
         Assert.Equal("Genesis 1:1, John 3:16", views(1))
         Assert.StartsWith("(John 3:16)  For God so loved the world", views(2))
@@ -72,18 +76,22 @@ Public Class MainMenuTests
     <Fact>
     Public Sub ListensToTheVerseListUntilStopped()
         If RanApart(Me) Then Return
-        Dim caption As String = Nothing
+        Dim caption As String = Nothing, format As SpeechLib.SpeechAudioFormatType
         Expect(Of frmMainMenu)(Sub(f)
                                    wthSettings.NoSpeech = False
+                                   wthSettings.optionVoiceQuality = 0
                                    CVLst.vlGroup(0).AddVerseByRef(1, 1, 1)
                                    CVLst.vlGroup(0).AddVerseByRef(43, 3, 16)
                                    f.SpeakButton.PerformClick()
                                    caption = f.SpeakButton.Text
+                                   Dim voice = GetType(SpeakLib).GetField("Voice", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+                                   format = DirectCast(voice, SpeechLib.SpVoice).AudioOutputStream.Format.Type
                                    f.SpeakButton.PerformClick()
                                    f.Button3.PerformClick()
                                End Sub)
         Run()
         Assert.Equal("Stop", caption)
+        Assert.Equal(SpeechLib.SpeechAudioFormatType.SAFT11kHz16BitStereo, format)
         Assert.Contains("speak: Genesis 1 1    In the beginning God created the heaven and the earth John 3 16    For God so loved", Output.ToString())
     End Sub
 

@@ -2,7 +2,7 @@ Public Class OptionsTests
     <Fact>
     Public Sub TestsVoiceAndMusicSavesSettingsAndRestoresDefaults()
         If RanApart(Me) Then Return
-        Dim voices As String = Nothing, saved As New DataSet
+        Dim voices As String = Nothing, saved As New DataSet, held As IO.FileStream = Nothing
         Expect(Of frmMainMenu)(Sub(f)
                                    wthSettings.NoSpeech = False
                                    wthSettings.NoDX = False
@@ -22,11 +22,21 @@ Public Class OptionsTests
                                    saved.ReadXml(IO.Path.Combine(Folder, "Settings.xml"))
                                    f.MenuItem7.PerformClick()
                                End Sub)
+        Expect(Of SetupTutor)(Sub(f)
+                                  held = IO.File.Open(IO.Path.Combine(Folder, "Settings.xml"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+                                  f.btnDone.PerformClick()
+                              End Sub)
+        Answer("OK")
+        Expect(Of frmMainMenu)(Sub(f)
+                                   held.Close()
+                                   f.MenuItem7.PerformClick()
+                               End Sub)
         Expect(Of SetupTutor)(Sub(f) f.Button2.PerformClick())
         Answer("OK")
         Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
         Run()
         Assert.Equal("Stand-in Voice", voices)
+        Assert.StartsWith("Your settings could not be saved:", Messages(Messages.Count - 2))
         Assert.Contains("speak: John 3, 16  For God so loved the world", Output.ToString())
         Assert.Matches("music: .*Ambient Music.*blank\.mid", Output.ToString())
         Assert.Equal("4", saved.Tables(0).Rows(0)("WordsPerSecond"))

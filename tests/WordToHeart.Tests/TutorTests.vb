@@ -29,12 +29,17 @@ Public Class TutorTests
     <Fact>
     Public Sub ShowsEachVerseAFewWordsAStepWithBackdropMusicAndQuiz()
         If RanApart(Me) Then Return
-        Dim backdrop As Boolean, quizzes As New List(Of String)
+        Dim backdrop As Boolean, quizzes As New List(Of String), reference As Point
         StartTutor(quiz:=True)
-        Expect(Of frmViewport)(Sub(f) backdrop = frmViewport.BackBitmap IsNot Nothing, Function() Spoken().Length > 0)
+        Expect(Of frmViewport)(Sub(f)
+                                   backdrop = frmViewport.BackBitmap IsNot Nothing
+                                   f.WindowState = FormWindowState.Normal
+                                   f.Size = New Size(1100, 600)
+                               End Sub, Function() Spoken().Length > 0)
         For i = 1 To 5
             Expect(Of frmQuizOnVerse)(Sub(f)
                                           quizzes.Add(f.Label1.Text)
+                                          reference = frmViewport.ScriptureRefRect
                                           f.Button4.PerformClick()
                                       End Sub)
         Next
@@ -48,6 +53,7 @@ Public Class TutorTests
         Assert.True(backdrop)
         Assert.Contains("music: ", Output.ToString())
         Assert.Equal("What does Genesis 1:3 say so far?", quizzes(4))
+        Assert.Equal(New Point(0, 600 - (wthSettings.TutorRefFontSize + 35)), reference)
         Assert.StartsWith("The tutor is finished.", Messages.Last())
     End Sub
 
