@@ -227,9 +227,9 @@ Public Class frmBible
         On Error Resume Next
         VoiceSpeakNULL()
         Dim vWin As New frmVerseHistory
-        If vWin.ShowDialog = 1 Then
+        If vWin.ShowDialog = DialogResult.OK Then
             strTranslation = ""
-            Me.DialogResult = 1
+            Me.DialogResult = DialogResult.OK
             Me.Close()
         End If
         vWin = Nothing
@@ -483,17 +483,17 @@ Public Class frmBible
         If RadioButton3.Checked Then
 
             If CVLst Is Nothing Then
-                MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48)
+                MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation)
                 Button2.Text = "Listen"
                 Exit Sub
             End If
             If CVLst.vlGroup Is Nothing Then
-                MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48)
+                MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation)
                 Button2.Text = "Listen"
                 Exit Sub
             End If
             If CVLst.vlGroup(0).objVerse Is Nothing Then
-                MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48)
+                MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation)
                 Button2.Text = "Listen"
                 Exit Sub
             End If
@@ -536,7 +536,7 @@ Public Class frmBible
         On Error Resume Next
         Dim vWin As New frmVerseHistory
         Dim sRef As String
-        If vWin.ShowDialog = 1 Then
+        If vWin.ShowDialog = DialogResult.OK Then
             sRef = vWin.ListBox1.GetItemText(vWin.ListBox1.SelectedItem)
             DisplayVerse(CBible.GetBookFromRef(sRef, 0), CBible.GetChapterFromRef(sRef), CBible.GetVerseFromRef(sRef))
         End If

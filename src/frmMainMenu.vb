@@ -26,14 +26,13 @@ Public Class frmMainMenu
     Public Sub StartTutor(ByVal vlst As VerseList)
         On Error Resume Next
         ' These three checks stop here when there is no list, no group array, or group 0 has no
-        ' verses. 48 is the exclamation icon.
-        If VB.IsNothing(CVLst) = True Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
-        If VB.IsNothing(CVLst.vlGroup) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
-        If VB.IsNothing(CVLst.vlGroup(0).objVerse) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
+        ' verses.
+        If VB.IsNothing(CVLst) = True Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
+        If VB.IsNothing(CVLst.vlGroup) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
+        If VB.IsNothing(CVLst.vlGroup(0).objVerse) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
         If VerseList.HasBeenSaved = False Then
-            ' 36 is Yes/No buttons with a question icon, and 6 is the Yes result. Any other answer
-            ' goes on without saving.
-            If MsgBox("Would you like to save your verse lists before starting the tutor?", 36) = 6 Then SaveVerseList()
+            ' Any answer but Yes goes on without saving.
+            If MsgBox("Would you like to save your verse lists before starting the tutor?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then SaveVerseList()
         End If
         MidiPlayer.LoadMidiList()
 ' Going back to this label builds a new FormattedVerseList, so each rerun starts from the list as
@@ -48,7 +47,7 @@ redo:
         Dim td As New Runner
         td.Run(Me.MdiParent, temp)
         td = Nothing
-        Dim result As MsgBoxResult = MsgBox("The tutor is finished." & vbCrLf & "Would you like to run the tutor again?", 36)
+        Dim result As MsgBoxResult = MsgBox("The tutor is finished." & vbCrLf & "Would you like to run the tutor again?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
         If result = MsgBoxResult.Yes Then GoTo redo
     End Sub
 
@@ -150,9 +149,9 @@ redo:
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error Resume Next
-        If VB.IsNothing(CVLst) = True Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
-        If VB.IsNothing(CVLst.vlGroup) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
-        If VB.IsNothing(CVLst.vlGroup(0).objVerse) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
+        If VB.IsNothing(CVLst) = True Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
+        If VB.IsNothing(CVLst.vlGroup) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
+        If VB.IsNothing(CVLst.vlGroup(0).objVerse) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
         ' One quiz dialog is shown per verse, in list order.
         For i = 0 To CVLst.vlGroup(CVLst.LastGroup).objVerse.Length - 1
             DoVerseQuiz(CBible.BooksOfBible(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex) & " " & CVLst.vlGroup(CVLst.LastGroup).objVerse(i).ChapterIndex & ":" & CVLst.vlGroup(CVLst.LastGroup).objVerse(i).VerseIndex, i)
@@ -195,9 +194,9 @@ redo:
 
     Private Sub MenuItem5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         On Error Resume Next
-        If VB.IsNothing(CVLst) = True Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
-        If VB.IsNothing(CVLst.vlGroup) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
-        If VB.IsNothing(CVLst.vlGroup(0).objVerse) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
+        If VB.IsNothing(CVLst) = True Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
+        If VB.IsNothing(CVLst.vlGroup) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
+        If VB.IsNothing(CVLst.vlGroup(0).objVerse) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
         For i = 0 To CVLst.vlGroup(CVLst.LastGroup).objVerse.Length - 1
             DoVerseQuiz(CBible.BooksOfBible(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex) & " " & CVLst.vlGroup(CVLst.LastGroup).objVerse(i).ChapterIndex & ":" & CVLst.vlGroup(CVLst.LastGroup).objVerse(i).VerseIndex, i)
         Next
@@ -218,9 +217,9 @@ redo:
         Me.Dispose()
     End Sub
     Private Sub SpeakButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpeakButton.Click
-        If VB.IsNothing(CVLst) = True Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
-        If VB.IsNothing(CVLst.vlGroup) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
-        If VB.IsNothing(CVLst.vlGroup(0).objVerse) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", 48) : Exit Sub
+        If VB.IsNothing(CVLst) = True Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
+        If VB.IsNothing(CVLst.vlGroup) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
+        If VB.IsNothing(CVLst.vlGroup(0).objVerse) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
         Dim p As String
         Dim f As String = ""
         ' The button caption holds the toggle state, so renaming "Listen" changes the behaviour.
@@ -277,7 +276,7 @@ redo:
             ' message.
             If .ShowDialog() = DialogResult.OK Then
                 CVLst.Save(.FileName)
-                If VerseList.HasBeenSaved Then MsgBox("Verse list saved as:" & vbCrLf & .FileName, 64)
+                If VerseList.HasBeenSaved Then MsgBox("Verse list saved as:" & vbCrLf & .FileName, MsgBoxStyle.Information)
             End If
         End With
     End Sub
