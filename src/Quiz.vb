@@ -3,14 +3,14 @@ Imports System.Windows.Forms
 
 Module Quiz
     ''' <summary>
-    ''' Punctuation is stripped and both texts lower-cased so only words count; str1 and str2 keep
-    ''' the originals for display.
+    ''' Punctuation is stripped and both texts lower-cased so only words count; UserText and
+    ''' VerseText keep the originals for display.
     ''' </summary>
     Public Sub QuizVerse(ByVal UserVerse As String, ByVal verse As String, ByVal dlg As frmQuizOnVerse)
         On Error Resume Next
-        Dim str1 As String, str2 As String
-        str1 = UserVerse
-        str2 = verse
+        Dim UserText As String, VerseText As String
+        UserText = UserVerse
+        VerseText = verse
         UserVerse = UserVerse.Replace(":", "")
         UserVerse = UserVerse.Replace(".", "")
         UserVerse = UserVerse.Replace(";", "")
@@ -26,27 +26,27 @@ Module Quiz
         UserVerse = UserVerse.ToLower
         verse = verse.ToLower
         'figure out how many words the verse is and how many the user is.
-        Dim vw() As String, uw() As String
-        Dim cArea() As Char, Correct As Integer, score As Double, perfect As Integer
+        Dim UserWords() As String, VerseWords() As String
+        Dim Separator() As Char, Correct As Integer, score As Double, perfect As Integer
         Dim i As Integer, i2 As Integer
-        cArea = (" ")
-        vw = UserVerse.Split(cArea, StringSplitOptions.RemoveEmptyEntries)
-        uw = verse.Split(cArea, StringSplitOptions.RemoveEmptyEntries)
+        Separator = (" ")
+        UserWords = UserVerse.Split(Separator, StringSplitOptions.RemoveEmptyEntries)
+        VerseWords = verse.Split(Separator, StringSplitOptions.RemoveEmptyEntries)
         Correct = 0
         ' Each word split from UserVerse scores once if it matches any word of verse; order is
         ' ignored and a repeated word scores again.
-        For i = 0 To vw.Length - 1
-            For i2 = 0 To uw.Length - 1
+        For i = 0 To UserWords.Length - 1
+            For i2 = 0 To VerseWords.Length - 1
                 ' Skill 3 needs an exact word; otherwise a user word found inside a verse word
                 ' counts, e.g. "lo" in "love".
                 If wthSettings.QuizSkill = 3 Then
                     'exact
-                    If uw(i2) = vw(i) Then
+                    If VerseWords(i2) = UserWords(i) Then
                         Correct += 1
                         Exit For
                     End If
                 Else
-                    If InStr(uw(i2), vw(i), CompareMethod.Text) Then
+                    If InStr(VerseWords(i2), UserWords(i), CompareMethod.Text) Then
                         Correct += 1
                         Exit For
                     End If
@@ -54,16 +54,12 @@ Module Quiz
             Next
         Next
 
-        score = Nothing
-        Dim a As Double
-        a = Nothing
-        perfect = uw.Length
+        perfect = VerseWords.Length
         'check for problems before I give an invalid score.
         If Correct > perfect Then Correct = perfect
         ' Dividing by the verse's word count: an 8-word verse with 6 correct scores 75%; the clamp
         ' above caps it at 100.
-        a = Correct / perfect
-        score = CInt(a * 100)
+        score = CInt(Correct / perfect * 100)
         If score < 0 Then score = 0
         If score > 100 Then score = 100
         If score < 60 Then
@@ -76,8 +72,8 @@ Module Quiz
             dlg.Label1.Visible = False
             dlg.GroupBox1.Visible = True
             dlg.RichTextBox1.Clear()
-            dlg.RichTextBox1.AppendText("You wrote: " & vbCrLf & "" & str1 & vbCrLf & vbCrLf)
-            dlg.RichTextBox1.AppendText("Complete verse: " & vbCrLf & "" & str2 & vbCrLf)
+            dlg.RichTextBox1.AppendText("You wrote: " & vbCrLf & "" & UserText & vbCrLf & vbCrLf)
+            dlg.RichTextBox1.AppendText("Complete verse: " & vbCrLf & "" & VerseText & vbCrLf)
             dlg.RichTextBox1.AppendText(vbCrLf & "Your score: " & vbCrLf & "" & score)
             dlg.Button1.Visible = False
             dlg.Button4.Text = "Accept"
