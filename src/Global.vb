@@ -6,11 +6,6 @@ Module [Global]
     Public CVLst As VerseList
     Public wthSettings As Options
     Public Viewport As frmViewport
-    ''' <summary>
-    ''' The timer of the latest Pause. A nested Pause replaces it, while each Pause waits on its own
-    ''' timer, which TickTimer stops.
-    ''' </summary>
-    Dim tmr As New Timer
     Public TTSSpeed As Integer = 60
 
     'Public Structures
@@ -18,15 +13,15 @@ Module [Global]
         Public ShadowColor As Integer
         Public BackgroundColor As Integer
         Public ImagesDir, BibleFilename As String
-        Public FitlerOldWords As Boolean
+        Public FilterOldWords As Boolean
         Public ResolutionIndex As Integer
-        Public optionCustomResolution, opntionDefaultResolution As Boolean
+        Public optionCustomResolution, optionDefaultResolution As Boolean
         Public MidiFolder As String
         Public WindowBackColor, WindowForeColor As Integer
         Public WindowFontName As String
         Public WindowFontSize As Integer
         Public WindowFontStyle As FontStyle
-        Public VerseListBackColor, VerseListForColor As Integer
+        Public VerseListForeColor, VerseListBackColor As Integer
         Public VerseListFontName As String
         Public VerseListFontSize As Integer
         Public VerseListFontStyle As FontStyle
@@ -52,7 +47,7 @@ Module [Global]
         Public WPS, MusicVolume, WaitTime, QuizSkill As Integer
         Public DrawImages, NoSpeech, NoDX, ShowTest As Boolean
         Public NumberOfRounds As Integer
-        Public InfinteRounds As Boolean
+        Public InfiniteRounds As Boolean
     End Structure
 
     ''' <summary>
@@ -62,12 +57,12 @@ Module [Global]
     <STAThread()>
     Public Function main() As Integer
         Try
-            Dim bmplocation As String
+            Dim bibleLocation As String
             Dim newUser As Boolean = False
-            Dim cf As New frmSplash
-            cf.ProgressBar1.Visible = True
-            cf.ProgressBar1.Maximum = 5
-            cf.Show()
+            Dim splash As New frmSplash
+            splash.ProgressBar1.Visible = True
+            splash.ProgressBar1.Maximum = 5
+            splash.Show()
             ' Sleep and DoEvents let the splash window paint before the long setup starts.
             System.Threading.Thread.Sleep(1)
             Application.DoEvents()
@@ -90,11 +85,10 @@ Module [Global]
                 If screenwidth <= 640 And screenHeight <= 480 Then resIndex = 0
                 If screenwidth < 1024 And screenHeight < 768 And screenwidth > 640 And screenHeight > 480 Then resIndex = 1
                 If screenwidth >= 1024 And screenHeight >= 768 Then resIndex = 2
-                Dim rec As New Rectangle
                 newUser = True
-                Dim m1 As New frmMsg
-                m1.Label1.Text = "Writing new settings file..."
-                m1.Show()
+                Dim writingMessage As New frmMsg
+                writingMessage.Label1.Text = "Writing new settings file..."
+                writingMessage.Show()
                 Application.DoEvents()
                 ' Boolean-like settings are stored as integers, -1 for true and 0 for false,
                 ' matching CInt of a Boolean.
@@ -117,7 +111,7 @@ Module [Global]
                 Dim InfinteRounds As Integer = 0
                 Dim BibleFilename As String = "kjv.bible"
                 Dim FitlerOldWords As Integer = 0
-                Dim HighlightedVerseFontName As String = cf.Font.Name
+                Dim HighlightedVerseFontName As String = splash.Font.Name
                 Dim HighlightedVerseFontSize As Integer = 10
                 Dim HighlightedVerseFontStyle As Integer = 0
                 Dim BackgroundColor As Integer = Color.Black.ToArgb
@@ -135,7 +129,7 @@ Module [Global]
                 Dim opntionDefaultResolution As Integer = 1
                 Dim optionCustomResolution As Integer = 0
                 Dim ResolutionIndex As Integer = 1
-                Dim TutorRefFontName As String = cf.Font.Name
+                Dim TutorRefFontName As String = splash.Font.Name
                 Dim TutorRefFontSize As Integer
                 Dim TutorScriptureFontSize As Integer
                 If resIndex = 2 Then
@@ -149,15 +143,15 @@ Module [Global]
                     TutorScriptureFontSize = 24
                 End If
                 Dim TutorRefFontStyle As Integer = 0
-                Dim TutorScriptureFontName As String = cf.Font.Name
+                Dim TutorScriptureFontName As String = splash.Font.Name
                 Dim TutorScriptureFontStyle As Integer = 0
-                Dim VerseListFontName As String = cf.Font.Name
+                Dim VerseListFontName As String = splash.Font.Name
                 Dim VerseListFontSize As Integer = 10
                 Dim VerseListFontStyle As Integer = 0
-                Dim VerseMarkerFontName As String = cf.Font.Name
+                Dim VerseMarkerFontName As String = splash.Font.Name
                 Dim VerseMarkerFontSize As Integer = 8
                 Dim VerseMarkerFontStyle As Integer = 2
-                Dim WindowFontName As String = cf.Font.Name
+                Dim WindowFontName As String = splash.Font.Name
                 Dim WindowFontSize As Integer = 9
                 ' Rows.Add fills columns by position, so the order of d must match the column
                 ' order below exactly. Both hold 48 values, and the numbered comments on the
@@ -216,21 +210,19 @@ Module [Global]
                 CfgDS.Tables(0).Columns.Add("ShadowColor")
                 CfgDS.Tables(0).Rows.Add(d)
                 CfgDS.WriteXml(Application.StartupPath & "\Settings.xml")
-                m1.Dispose()
+                writingMessage.Dispose()
             End If
 
 
             XmlSettings.LoadXmlSettings()
-            cf.ProgressBar1.Value = 2
-            ' wthSettings is read only after LoadXmlSettings has run.
-            Dim CBibleFilename As String = wthSettings.BibleFilename
-            bmplocation = "kjv\kjv"
+            splash.ProgressBar1.Value = 2
+            bibleLocation = "kjv\kjv"
             ' BibleFilename is checked as given, so a relative path is resolved against the
             ' current directory, and handed on without its extension, which BibleReader adds. If
             ' the file does not exist, the relative path "kjv\kjv" is used instead.
-            If IO.File.Exists(CBibleFilename) = True Then bmplocation = IO.Path.ChangeExtension(CBibleFilename, Nothing)
-            CBible = New BibleReader(bmplocation)
-            cf.ProgressBar1.Value = 3
+            If IO.File.Exists(wthSettings.BibleFilename) = True Then bibleLocation = IO.Path.ChangeExtension(wthSettings.BibleFilename, Nothing)
+            CBible = New BibleReader(bibleLocation)
+            splash.ProgressBar1.Value = 3
             ' CVLst must exist before UpdateVerseListView is called below, because that method
             ' reads it.
             CVLst = New VerseList()
@@ -238,25 +230,25 @@ Module [Global]
             Dim Window_MainMenu As New frmMainMenu
             If IO.File.Exists(Application.StartupPath & "\Settings.xml") = False Then
                 MsgBox("This is the first time Word to Heart has started. Please configure the program before continuing.", MsgBoxStyle.Information)
-                Dim f2 As New SetupTutor
-                f2.ShowDialog()
-                f2 = Nothing
+                Dim setup As New SetupTutor
+                setup.ShowDialog()
+                setup = Nothing
             End If
 
             If IO.File.Exists(Application.StartupPath & "\History.table") = False Then IO.File.Create(Application.StartupPath & "\History.table").Close()
 
-            cf.ProgressBar1.Value = 4
+            splash.ProgressBar1.Value = 4
 
             CVLst.UpdateVerseListView(Window_MainMenu.rtfVLst)
 
-            cf.ProgressBar1.Value = 5
-            cf.Dispose()
-            cf = Nothing
+            splash.ProgressBar1.Value = 5
+            splash.Dispose()
+            splash = Nothing
             '======== MENU ========
             If newUser = True Then
                 MsgBox("Welcome to Word to Heart!" & ControlChars.NewLine & "Since this is your time time using this program, please go over the program's settings and then click done.", MsgBoxStyle.Information)
-                Dim f2 As New SetupTutor
-                f2.ShowDialog()
+                Dim setup As New SetupTutor
+                setup.ShowDialog()
             End If
             ' ShowDialog blocks until the main menu closes, and main then returns 0.
             Window_MainMenu.ShowDialog()
@@ -275,19 +267,17 @@ Module [Global]
     Public Sub Pause(ByVal ms As Integer)
         'A simple pause function that makes a call to windows. Do not use this in a loop without adding a Application.DoEvents, as it could freeze.
         Try
-            tmr = New Timer
-            Dim waiting As Timer = tmr
+            Dim tmr As New Timer
             tmr.Interval = ms
             tmr.Enabled = True
             tmr.Start()
             ' Adding the handler after Start works because a Windows Forms timer delivers Tick
             ' only when messages are pumped, which happens in the loop below.
             AddHandler tmr.Tick, AddressOf TickTimer
-            While waiting.Enabled = True
+            While tmr.Enabled = True
                 Application.DoEvents()
             End While
-            waiting.Dispose()
-            tmr = Nothing
+            tmr.Dispose()
         Catch ex As Exception
             ' An ms below 1 makes the Interval setter throw, which lands here. Thread.Sleep then
             ' blocks the UI thread instead of pumping messages.

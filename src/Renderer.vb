@@ -59,7 +59,7 @@ Public Class Renderer
             Dim nRound As Integer = 1
             hlrnds = wthSettings.NumberOfRounds
             ' Infinite rounds means 999 rounds.
-            If wthSettings.InfinteRounds = True Then hlrnds = 999
+            If wthSettings.InfiniteRounds = True Then hlrnds = 999
             Do
                 ' With WPS 3, CurrentWord goes -1, 2, 5, 8..., so the first step shows words 0
                 ' through 2.

@@ -56,11 +56,11 @@ Public Class SetupTutor
         wthSettings.NoSpeech = Me.chkNoSpeech.Checked
         wthSettings.NoDX = chkNoDX.Checked
         wthSettings.ShowTest = chkShowTest.Checked
-        wthSettings.InfinteRounds = chkInfiniteRounds.Checked
+        wthSettings.InfiniteRounds = chkInfiniteRounds.Checked
         wthSettings.NumberOfRounds = numRounds.Value
         wthSettings.BibleFilename = TextBox2.Text
         ' These values are fixed and overwrite whatever was stored before on every save.
-        wthSettings.FitlerOldWords = False
+        wthSettings.FilterOldWords = False
         wthSettings.HighlightedVerseFontName = lblHighlightedVerseColor.Font.Name
         wthSettings.HighlightedVerseFontSize = lblHighlightedVerseColor.Font.Size
         ' FontStyle is a set of flags: Bold = 1, Italic = 2, so Bold Italic is stored as 3.
@@ -71,17 +71,14 @@ Public Class SetupTutor
         wthSettings.HighlightedVerseForeColor = lblHighlightedVerseColor.ForeColor.ToArgb
         wthSettings.TutorRefFontForeColor = lblTutorRefFontColor.ForeColor.ToArgb
         wthSettings.TutorScriptureFontForeColor = lblTutorScriptureFontColor.ForeColor.ToArgb
-        ' VerseListForColor holds the verse list's back colour and VerseListBackColor holds its
-        ' text colour. Load reads them the same way, so changing one side alone would swap the
-        ' colours.
-        wthSettings.VerseListForColor = lblVerseListWindowColor.BackColor.ToArgb
-        wthSettings.VerseListBackColor = lblVerseListWindowColor.ForeColor.ToArgb
+        wthSettings.VerseListBackColor = lblVerseListWindowColor.BackColor.ToArgb
+        wthSettings.VerseListForeColor = lblVerseListWindowColor.ForeColor.ToArgb
         wthSettings.VerseMarkerForeColor = lblVerseMarkerColor.ForeColor.ToArgb
         wthSettings.WindowBackColor = SystemColors.Control.ToArgb
         wthSettings.WindowForeColor = SystemColors.ControlText.ToArgb
         wthSettings.ImagesDir = txtImgDir.Text
         wthSettings.MidiFolder = TextBox1.Text
-        wthSettings.opntionDefaultResolution = True
+        wthSettings.optionDefaultResolution = True
         wthSettings.optionCustomResolution = False
         wthSettings.ResolutionIndex = 0
         wthSettings.TutorRefFontName = lblTutorRefFontColor.Font.Name
@@ -101,9 +98,9 @@ Public Class SetupTutor
         wthSettings.BackgroundColor = picBackgroundColor.BackColor.ToArgb
         wthSettings.ShadowColor = picShadowColor.BackColor.ToArgb
 
-        ' The Item indexes must match the column order of table 0 in CfgDS. Items 22 and 23 take
-        ' VerseListBackColor and then VerseListForColor, which is the reverse of the order in
-        ' which they are set above.
+        ' The Item indexes must match the column order of table 0 in CfgDS. The columns of items
+        ' 22 and 23 are named VerseListBackColor and VerseListForColor, but hold the verse list's
+        ' text colour and back colour.
         CfgDS.Tables(0).Rows(0).Item(0) = wthSettings.optionVoice
         CfgDS.Tables(0).Rows(0).Item(1) = wthSettings.optionVoiceRate
         CfgDS.Tables(0).Rows(0).Item(2) = wthSettings.optionVoiceQuality
@@ -117,23 +114,23 @@ Public Class SetupTutor
         CfgDS.Tables(0).Rows(0).Item(10) = wthSettings.NoSpeech
         CfgDS.Tables(0).Rows(0).Item(11) = wthSettings.NoDX
         CfgDS.Tables(0).Rows(0).Item(12) = wthSettings.NumberOfRounds
-        CfgDS.Tables(0).Rows(0).Item(13) = wthSettings.InfinteRounds
+        CfgDS.Tables(0).Rows(0).Item(13) = wthSettings.InfiniteRounds
         CfgDS.Tables(0).Rows(0).Item(14) = wthSettings.BibleFilename
-        CfgDS.Tables(0).Rows(0).Item(15) = wthSettings.FitlerOldWords
+        CfgDS.Tables(0).Rows(0).Item(15) = wthSettings.FilterOldWords
         CfgDS.Tables(0).Rows(0).Item(16) = wthSettings.HighlightedVerseFontName
         CfgDS.Tables(0).Rows(0).Item(17) = wthSettings.HighlightedVerseFontSize
         CfgDS.Tables(0).Rows(0).Item(18) = wthSettings.HighlightedVerseFontStyle
         CfgDS.Tables(0).Rows(0).Item(19) = wthSettings.HighlightedVerseForeColor
         CfgDS.Tables(0).Rows(0).Item(20) = wthSettings.TutorRefFontForeColor
         CfgDS.Tables(0).Rows(0).Item(21) = wthSettings.TutorScriptureFontForeColor
-        CfgDS.Tables(0).Rows(0).Item(22) = wthSettings.VerseListBackColor
-        CfgDS.Tables(0).Rows(0).Item(23) = wthSettings.VerseListForColor
+        CfgDS.Tables(0).Rows(0).Item(22) = wthSettings.VerseListForeColor
+        CfgDS.Tables(0).Rows(0).Item(23) = wthSettings.VerseListBackColor
         CfgDS.Tables(0).Rows(0).Item(24) = wthSettings.VerseMarkerForeColor
         CfgDS.Tables(0).Rows(0).Item(25) = wthSettings.WindowBackColor
         CfgDS.Tables(0).Rows(0).Item(26) = wthSettings.WindowForeColor
         CfgDS.Tables(0).Rows(0).Item(27) = wthSettings.ImagesDir
         CfgDS.Tables(0).Rows(0).Item(28) = wthSettings.MidiFolder
-        CfgDS.Tables(0).Rows(0).Item(29) = wthSettings.opntionDefaultResolution
+        CfgDS.Tables(0).Rows(0).Item(29) = wthSettings.optionDefaultResolution
         CfgDS.Tables(0).Rows(0).Item(30) = wthSettings.optionCustomResolution
         CfgDS.Tables(0).Rows(0).Item(31) = wthSettings.ResolutionIndex
         CfgDS.Tables(0).Rows(0).Item(32) = wthSettings.TutorRefFontName
@@ -178,7 +175,7 @@ Public Class SetupTutor
             voice = Nothing
         End If
 
-        chkInfiniteRounds.Checked = wthSettings.InfinteRounds
+        chkInfiniteRounds.Checked = wthSettings.InfiniteRounds
         ' numRounds.Minimum is 1, and assigning a lower Value would throw. The raised value is
         ' also kept in wthSettings.
         If wthSettings.NumberOfRounds < 1 Then
@@ -216,20 +213,20 @@ Public Class SetupTutor
         txtImgDir.Text = wthSettings.ImagesDir
         Me.TextBox1.Text = wthSettings.MidiFolder
         lblHighlightedVerseColor.Font = New Font(wthSettings.HighlightedVerseFontName, wthSettings.HighlightedVerseFontSize, wthSettings.HighlightedVerseFontStyle)
-        lblHighlightedVerseColor.BackColor = Color.FromArgb(wthSettings.VerseListForColor)
+        lblHighlightedVerseColor.BackColor = Color.FromArgb(wthSettings.VerseListBackColor)
         lblHighlightedVerseColor.ForeColor = Color.FromArgb(wthSettings.HighlightedVerseForeColor)
         PictureBox8.BackColor = Color.FromArgb(wthSettings.HighlightedVerseForeColor)
 
         lblVerseMarkerColor.Font = New Font(wthSettings.VerseMarkerFontName, wthSettings.VerseMarkerFontSize, wthSettings.VerseMarkerFontStyle)
-        lblVerseMarkerColor.BackColor = Color.FromArgb(wthSettings.VerseListForColor)
+        lblVerseMarkerColor.BackColor = Color.FromArgb(wthSettings.VerseListBackColor)
         lblVerseMarkerColor.ForeColor = Color.FromArgb(wthSettings.VerseMarkerForeColor)
         PictureBox11.BackColor = Color.FromArgb(wthSettings.VerseMarkerForeColor)
 
         lblVerseListWindowColor.Font = New Font(wthSettings.VerseListFontName, wthSettings.VerseListFontSize, wthSettings.VerseListFontStyle)
-        lblVerseListWindowColor.ForeColor = Color.FromArgb(wthSettings.VerseListBackColor)
-        lblVerseListWindowColor.BackColor = Color.FromArgb(wthSettings.VerseListForColor)
-        PictureBox6.BackColor = Color.FromArgb(wthSettings.VerseListForColor)
-        PictureBox5.BackColor = Color.FromArgb(wthSettings.VerseListBackColor)
+        lblVerseListWindowColor.ForeColor = Color.FromArgb(wthSettings.VerseListForeColor)
+        lblVerseListWindowColor.BackColor = Color.FromArgb(wthSettings.VerseListBackColor)
+        PictureBox6.BackColor = Color.FromArgb(wthSettings.VerseListBackColor)
+        PictureBox5.BackColor = Color.FromArgb(wthSettings.VerseListForeColor)
 
         lblTutorRefFontColor.Font = New Font(wthSettings.TutorRefFontName, wthSettings.TutorRefFontSize, wthSettings.TutorRefFontStyle)
         lblTutorRefFontColor.BackColor = Color.Black

@@ -17,11 +17,11 @@ Public Class frmBible
         ' still applied.
         On Error Resume Next
         Me.rtfBible.Font = New Font(wthSettings.VerseListFontName, wthSettings.VerseListFontSize, FontStyle.Regular)
-        Me.rtfBible.ForeColor = Color.FromArgb(wthSettings.VerseListBackColor)
-        Me.rtfBible.BackColor = Color.FromArgb(wthSettings.VerseListForColor)
+        Me.rtfBible.ForeColor = Color.FromArgb(wthSettings.VerseListForeColor)
+        Me.rtfBible.BackColor = Color.FromArgb(wthSettings.VerseListBackColor)
         Me.rtfVLst.Font = New Font(wthSettings.VerseListFontName, wthSettings.VerseListFontSize, FontStyle.Regular)
-        Me.rtfVLst.ForeColor = Color.FromArgb(wthSettings.VerseListBackColor)
-        Me.rtfVLst.BackColor = Color.FromArgb(wthSettings.VerseListForColor)
+        Me.rtfVLst.ForeColor = Color.FromArgb(wthSettings.VerseListForeColor)
+        Me.rtfVLst.BackColor = Color.FromArgb(wthSettings.VerseListBackColor)
     End Sub
     Public Sub setupTree()
         On Error Resume Next
@@ -105,7 +105,7 @@ Public Class frmBible
                 If chapCount < 0 Then chapCount = 0
                 rtfBible.SelectionLength = chapCount
                 rtfBible.SelectionFont = New Font(wthSettings.VerseListFontName, wthSettings.VerseListFontSize, FontStyle.Regular)
-                rtfBible.SelectionColor = Color.FromArgb(wthSettings.VerseListBackColor)
+                rtfBible.SelectionColor = Color.FromArgb(wthSettings.VerseListForeColor)
             End If
             Verse2 = ""
             If DisplayChapter Then

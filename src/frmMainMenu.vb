@@ -249,8 +249,8 @@ redo:
         On Error Resume Next
         rtfVLst.Font = New Font(wthSettings.VerseListFontName, CSng(wthSettings.VerseListFontSize), FontStyle.Regular)
         ' FromArgb reads each stored integer as a packed ARGB colour.
-        rtfVLst.ForeColor = Color.FromArgb(wthSettings.VerseListBackColor)
-        rtfVLst.BackColor = Color.FromArgb(wthSettings.VerseListForColor)
+        rtfVLst.ForeColor = Color.FromArgb(wthSettings.VerseListForeColor)
+        rtfVLst.BackColor = Color.FromArgb(wthSettings.VerseListBackColor)
     End Sub
 
     Private Sub MenuItem9_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click

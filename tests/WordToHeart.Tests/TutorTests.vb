@@ -10,7 +10,7 @@ Public Class TutorTests
                                    wthSettings.WPS = 5
                                    wthSettings.WaitTime = 1
                                    wthSettings.NumberOfRounds = 1
-                                   wthSettings.InfinteRounds = False
+                                   wthSettings.InfiniteRounds = False
                                    wthSettings.NoSpeech = False
                                    wthSettings.optionVoiceRate = 10
                                    wthSettings.optionPlayMidi = True
