@@ -32,10 +32,6 @@ Public Class Renderer
     ''' </summary>
     Public Sub Render(ByVal vrs As FormattedVerseList.VersesGroup.Verses)
         Try
-            Dim u As String = ""
-            For i = 0 To vrs.ScriptureText.Length - 1
-                u &= vrs.ScriptureText(i)
-            Next
             TextScriptureRefEx = vrs.ReferenceName
             TextScriptureContentsEx = vrs.ScriptureText
 
@@ -55,20 +51,20 @@ Public Class Renderer
             nHowLong = wthSettings.WaitTime
 
             'repeat the verse NumberOfRounds or infinity
-            Dim hlrnds As Integer
+            Dim rounds As Integer
             Dim nRound As Integer = 1
-            hlrnds = wthSettings.NumberOfRounds
+            rounds = wthSettings.NumberOfRounds
             ' Infinite rounds means 999 rounds.
-            If wthSettings.InfiniteRounds = True Then hlrnds = 999
+            If wthSettings.InfiniteRounds = True Then rounds = 999
             Do
                 ' With WPS 3, CurrentWord goes -1, 2, 5, 8..., so the first step shows words 0
                 ' through 2.
                 CurrentWord = -1
-                frmViewport.TextScriptureRefExTEMP = TextScriptureRefEx
+                frmViewport.ScriptureRefText = TextScriptureRefEx
                 UpdateContentsRect()
 
                 Do
-                    Dim QzMe As Boolean = wthSettings.ShowTest
+                    Dim showQuiz As Boolean = wthSettings.ShowTest
                     CurrentWord += wthSettings.WPS
                     ' Clamped to the last index, so the last step can add fewer than WPS words and
                     ' the inner loop stops there. A verse with no words gives -1, and its one step
@@ -114,10 +110,10 @@ Public Class Renderer
                         PauseOnMe(nHowLong)
                     End If
 
-                    frmViewport.TextScriptureContentsExTEMP = ""
+                    frmViewport.ScriptureContentsText = ""
                     ' Shown and spoken text is cumulative from word 0, not just the new chunk.
                     For i = 0 To CurrentWord
-                        frmViewport.TextScriptureContentsExTEMP &= TextScriptureContentsEx(i) & " "
+                        frmViewport.ScriptureContentsText &= TextScriptureContentsEx(i) & " "
                     Next
                     UpdateContentsRect()
 
@@ -128,7 +124,7 @@ Public Class Renderer
 
                     If wthSettings.NoSpeech = False Then SpeakLib.ChangeRate(TTSSpeed)
                     If wthSettings.NoSpeech = False Then
-                        SpeakLib.VoiceSpeak(frmViewport.TextScriptureContentsExTEMP)
+                        SpeakLib.VoiceSpeak(frmViewport.ScriptureContentsText)
                         If frmViewport.UserWantsToSkip Or (Viewport.Visible = False) Then Exit Do
                         Do Until SpeakLib.VoiceStatus.EndsWith("srsedone") = True
                             If frmViewport.UserWantsToSkip Or (Viewport.Visible = False) Then Exit Do
@@ -153,14 +149,14 @@ Public Class Renderer
                     ' A finished song is replaced only at step boundaries.
                     If wthSettings.optionPlayMidi = True Then MidiPlayer.LoopSong(Viewport)
 
-                    ' QzMe is read at the top of the step, so a ShowTest change takes effect on
+                    ' showQuiz is read at the top of the step, so a ShowTest change takes effect on
                     ' the next step.
-                    If QzMe = True Then
+                    If showQuiz = True Then
                         Dim quizbox As New frmQuizOnVerse
                         quizbox.Label1.Text = "What does " & vrs.ReferenceName & " say so far?"
                         quizbox.TextBox1.Text = ""
                         If quizbox.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            Quiz.QuizVerse(quizbox.TextBox1.Text, frmViewport.TextScriptureContentsExTEMP, quizbox)
+                            Quiz.QuizVerse(quizbox.TextBox1.Text, frmViewport.ScriptureContentsText, quizbox)
                         End If
                         quizbox.Dispose()
                     End If
@@ -169,7 +165,7 @@ Public Class Renderer
 
                 'loop verse for the proper number of rounds
                 nRound += 1
-            Loop While nRound <= hlrnds
+            Loop While nRound <= rounds
 
             ' Reached only without an exception. Resetting UserWantsToSkip keeps the next verse
             ' from being skipped immediately.
@@ -225,21 +221,21 @@ Public Class Renderer
     Public Sub UpdateContentsRect()
         On Error Resume Next
 
-        If frmViewport.TextScriptureContentsExTEMP Is Nothing Then Exit Sub
+        If frmViewport.ScriptureContentsText Is Nothing Then Exit Sub
         Dim yAdjust As Integer = 30
         ' Contents are centred vertically (top at half height minus 15) only when the text fits
         ' the screen class: 400, 500 or 600 characters. Longer text, or a size outside all three
         ' classes, keeps the top at 30.
         If Viewport.Width <= 640 And Viewport.Height <= 480 Then
-            If frmViewport.TextScriptureContentsExTEMP.Length <= 400 Then
+            If frmViewport.ScriptureContentsText.Length <= 400 Then
                 yAdjust = (Viewport.Height \ 2) - 15
             End If
         ElseIf (Viewport.Width < 1024 And Viewport.Width > 640) And (Viewport.Height < 768 And Viewport.Height > 480) Then
-            If frmViewport.TextScriptureContentsExTEMP.Length <= 500 Then
+            If frmViewport.ScriptureContentsText.Length <= 500 Then
                 yAdjust = (Viewport.Height \ 2) - 15
             End If
         ElseIf Viewport.Width >= 1024 And Viewport.Height >= 768 Then
-            If frmViewport.TextScriptureContentsExTEMP.Length <= 600 Then
+            If frmViewport.ScriptureContentsText.Length <= 600 Then
                 yAdjust = (Viewport.Height \ 2) - 15
             End If
         End If
@@ -250,8 +246,7 @@ Public Class Renderer
     Private Sub LoadGraphics()
         On Error Resume Next
 
-        Dim Contheight As Single = wthSettings.TutorRefFontSize
-        Dim ConttHeight As Single = wthSettings.TutorScriptureFontSize
+        Dim refFontHeight As Single = wthSettings.TutorRefFontSize
 
         Dim cx As Integer, cy As Integer, rx As Integer, ry As Integer
         ' A viewport outside the first two size classes, e.g. 1280x700, takes the third.
@@ -261,17 +256,17 @@ Public Class Renderer
             rx = 0
             ' Places the reference near the bottom, e.g. 768 - (24 + 35) = 709 for a size-24
             ' reference font.
-            ry = Viewport.Height - CInt(Contheight + 35)
+            ry = Viewport.Height - CInt(refFontHeight + 35)
         ElseIf (Viewport.Width < 1024 And Viewport.Width > 640) And (Viewport.Height < 768 And Viewport.Height > 480) Then
             cx = 10
             cy = 10
             rx = 0
-            ry = Viewport.Height - CInt(Contheight + 35)
+            ry = Viewport.Height - CInt(refFontHeight + 35)
         Else
             cx = 10
             cy = 10
             rx = 0
-            ry = Viewport.Height - CInt(Contheight + 35)
+            ry = Viewport.Height - CInt(refFontHeight + 35)
         End If
         frmViewport.ScriptureContRect = New System.Drawing.Point(cx, cy)
 
@@ -290,7 +285,7 @@ Public Class Renderer
             Color.FromArgb(wthSettings.TutorRefFontForeColor), _
             Color.FromArgb(wthSettings.TutorRefFontForeColor), _
             LinearGradientMode.Horizontal)
-        frmViewport.ScripRefFont = New Font(wthSettings.TutorRefFontName, CSng(wthSettings.TutorRefFontSize))
+        frmViewport.ScripRefFont = New Font(wthSettings.TutorRefFontName, wthSettings.TutorRefFontSize)
         frmViewport.ScripRefFormt = New StringFormat(StringFormatFlags.LineLimit)
         frmViewport.ScripRefFormt.Alignment = StringAlignment.Center
         'ContextFont
@@ -299,7 +294,7 @@ Public Class Renderer
             Color.FromArgb(wthSettings.TutorScriptureFontForeColor), _
             Color.FromArgb(wthSettings.TutorScriptureFontForeColor), _
             LinearGradientMode.Horizontal)
-        frmViewport.ScripContextFont = New Font(wthSettings.TutorScriptureFontName, CSng(wthSettings.TutorScriptureFontSize))
+        frmViewport.ScripContextFont = New Font(wthSettings.TutorScriptureFontName, wthSettings.TutorScriptureFontSize)
         frmViewport.ScripContextFormt = New StringFormat(StringFormatFlags.LineLimit)
         frmViewport.ScripContextFormt.Alignment = StringAlignment.Center
         If wthSettings.DrawImages Then frmViewport.BackBitmap = New Bitmap(New MemoryStream(File.ReadAllBytes(GetRandomBackdrop)))
@@ -309,11 +304,10 @@ Public Class Renderer
     ''' Takes seconds, not milliseconds: 3 becomes 3000. Interval must be positive, so 0 or less
     ''' throws, and the Catch sleeps without waiting.
     ''' </summary>
-    Private Sub PauseOnMe(ByVal ms As Integer)
-        ms *= 1000
+    Private Sub PauseOnMe(ByVal seconds As Integer)
         Try
             tmr = New System.Windows.Forms.Timer
-            tmr.Interval = ms
+            tmr.Interval = seconds * 1000
             tmr.Enabled = True
             tmr.Start()
             ' Tick is raised through DoEvents on this thread. The wait ends on the tick, a hidden
@@ -326,7 +320,7 @@ Public Class Renderer
             tmr.Dispose()
             tmr = Nothing
         Catch ex As System.Exception
-            System.Threading.Thread.Sleep(ms)
+            System.Threading.Thread.Sleep(seconds * 1000)
             Application.DoEvents()
         End Try
     End Sub

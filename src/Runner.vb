@@ -34,10 +34,10 @@ Public Class Runner
             'HISTORY
             History.AddVerseHistory(vlst.vlGroups(vlst.LastGroup).objVerses(i).ReferenceName)
 
-            Dim tmpA As New Renderer
-            tmpA.Render(vlst.vlGroups(vlst.LastGroup).objVerses(i))
+            Dim verseRenderer As New Renderer
+            verseRenderer.Render(vlst.vlGroups(vlst.LastGroup).objVerses(i))
 
-            tmpA = Nothing
+            verseRenderer = Nothing
 
             If wthSettings.optionPlayMidi = True Then MidiPlayer.StopPlaying(Viewport)
 

@@ -7,7 +7,7 @@ Public Class frmViewport
 
     Public Shared UserWantsToEnd, UserWantsToSkip As Boolean
     Public Shared DrawBackdrop, DrawReference, DrawContext As Boolean
-    Public Shared TextScriptureRefExTEMP, TextScriptureContentsExTEMP As String
+    Public Shared ScriptureRefText, ScriptureContentsText As String
     Public Shared BackBitmap As Bitmap
     Public Shared Shadowbrush, ScripRefbrush, ScripContextbrush As Brush
     Public Shared ScripRefFont, ScripContextFont As Font
@@ -23,8 +23,8 @@ Public Class frmViewport
                 g.DrawImage(BackBitmap, Me.ClientRectangle)
             End If
         End If
-        If DrawReference Then DrawShadowedText(g, TextScriptureRefExTEMP, ScripRefFont, ScripRefbrush, ScripRefFormt, ScriptureRefRect)
-        If DrawContext Then DrawShadowedText(g, TextScriptureContentsExTEMP, ScripContextFont, ScripContextbrush, ScripContextFormt, ScriptureContRect)
+        If DrawReference Then DrawShadowedText(g, ScriptureRefText, ScripRefFont, ScripRefbrush, ScripRefFormt, ScriptureRefRect)
+        If DrawContext Then DrawShadowedText(g, ScriptureContentsText, ScripContextFont, ScripContextbrush, ScripContextFormt, ScriptureContRect)
     End Sub
 
     ''' <summary>
