@@ -5,10 +5,10 @@ Public Class BibleReader
     Public BooksOfBible() As String = {"", "Genesis", "Exodus", "Leviticus", "Numbers", "Deuteronomy", "Joshua", "Judges", "Ruth", "1 Samuel", "2 Samuel", "1 Kings", "2 Kings", "1 Chronicles", "2 Chronicles", "Ezra", "Nehemiah", "Esther", "Job", "Psalms", "Proverbs", "Ecclesiastes", "Songs", "Isaiah", "Jeremiah", "Lamentations", "Ezekiel", "Daniel", "Hosea", "Joel", "Amos", "Obadiah", "Jonah", "Micah", "Nahum", "Habakkuk", "Zephaniah", "Haggai", "Zechariah", "Malachi", "Matthew", "Mark", "Luke", "John", "Acts", "Romans", "1 Corinthians", "2 Corinthians", "Galatians", "Ephesians", "Philippians", "Colossians", "1 Thessalonians", "2 Thessalonians", "1 Timothy", "2 Timothy", "Titus", "Philemon", "Hebrews", "James", "1 Peter", "2 Peter", "1 John", "2 John", "3 John", "Jude", "Revelation"}
     Dim Numbers() As Integer = {0, 1, 2, 3, 4, 5, 6, 7, 8, 9}
     Dim BibleFilename As String
-    Dim tmpverses() As String
-    Dim tmpverses2() As String
+    Dim VerseKeys() As String
+    Dim VerseTexts() As String
     ''' <summary>
-    ''' StartRead must have loaded the book first, because only tmpverses is searched.
+    ''' StartRead must have loaded the book first, because only VerseKeys is searched.
     ''' </summary>
     Public Function ReferenceExistsX(ByVal bix As Integer, ByVal cix As Integer, ByVal vix As Integer) As Boolean
         On Error Resume Next
@@ -24,7 +24,7 @@ Public Class BibleReader
         ' Chapter and verse are not padded.
         Dim r As String = book & "|" & cix & "|" & vix & "|"
 
-        If Array.IndexOf(tmpverses, r) >= 0 Then Return True
+        If Array.IndexOf(VerseKeys, r) >= 0 Then Return True
         Return False
     End Function
     ''' <summary>
@@ -91,22 +91,22 @@ Public Class BibleReader
         Dim b As Char() = New Char(0) {"@"}
 
 
-        Dim bs As String = BibleFilename
-        bs = bs.Replace(".bible", CStr(bi - 1) & ".index")
+        Dim IndexFilename As String = BibleFilename
+        IndexFilename = IndexFilename.Replace(".bible", CStr(bi - 1) & ".index")
 
-        Dim sr As New System.IO.StreamReader(bs)
+        Dim sr As New System.IO.StreamReader(IndexFilename)
         verses = sr.ReadToEnd
         sr.Close()
-        ' Both files are split on "@". The same position in tmpverses and tmpverses2 holds the key
+        ' Both files are split on "@". The same position in VerseKeys and VerseTexts holds the key
         ' and the text of one verse, and GetVerseX depends on that pairing.
-        tmpverses = verses.Split(b)
+        VerseKeys = verses.Split(b)
 
-        Dim Localbs As String = BibleFilename
-        Localbs = Localbs.Replace(".bible", CStr(bi - 1) & ".bible")
-        Dim sr2 As New System.IO.StreamReader(Localbs)
+        Dim TextFilename As String = BibleFilename
+        TextFilename = TextFilename.Replace(".bible", CStr(bi - 1) & ".bible")
+        Dim sr2 As New System.IO.StreamReader(TextFilename)
         verses = sr2.ReadToEnd
         sr2.Close()
-        tmpverses2 = verses.Split(b)
+        VerseTexts = verses.Split(b)
         sr = Nothing
 
     End Sub
@@ -114,8 +114,8 @@ Public Class BibleReader
     Public Sub EndRead()
         On Error Resume Next
 
-        tmpverses = Nothing
-        tmpverses2 = Nothing
+        VerseKeys = Nothing
+        VerseTexts = Nothing
     End Sub
 
 
@@ -133,11 +133,11 @@ Public Class BibleReader
 
             Dim r As String = book & "|" & ci & "|" & vi & "|"
 
-            ' The matching text sits at the same position in tmpverses2.
-            Dim f As Integer = Array.IndexOf(tmpverses, r)
+            ' The matching text sits at the same position in VerseTexts.
+            Dim f As Integer = Array.IndexOf(VerseKeys, r)
             ' An unknown reference returns Nothing, while an exception returns a single space.
             If f < 0 Then GoTo LeaveQuickly
-            v = tmpverses2(f)
+            v = VerseTexts(f)
         Catch ex As Exception
             v = " "
         End Try
@@ -186,8 +186,7 @@ LeaveQuickly:
             tBook = BooksOfBible.Length - 1
         End If
 
-        Dim RetVal As String = BooksOfBible(tBook)
-        Return RetVal
+        Return BooksOfBible(tBook)
     End Function
 
     Public Function GetBookFromRef(ByVal ref As String, ByVal cbook As Integer) As Integer
@@ -274,8 +273,6 @@ LeaveQuickly:
     End Function
 
     Public Sub New(ByVal filename As String)
-        Dim RetVal As String
-        RetVal = filename & ".index"
         BibleFilename = filename & ".bible"
         ' The per-book files are built from the whole Bible when they are missing.
         If IO.File.Exists(IO.Path.GetFullPath(filename & "0.index")) = False Then CreateIndex(filename)
@@ -285,15 +282,15 @@ LeaveQuickly:
 
         Try
 
-            Dim sWr As System.IO.StreamReader
+            Dim sr As System.IO.StreamReader
             Dim r As String
-            sWr = New System.IO.StreamReader(BibleFilename)
-            r = sWr.ReadToEnd
-            sWr.Close()
+            sr = New System.IO.StreamReader(BibleFilename)
+            r = sr.ReadToEnd
+            sr.Close()
 
             ' There are 66 buckets, one per book, and book number n goes into bucket n - 1.
-            Dim i(65) As String
-            Dim j(65) As String
+            Dim BookTexts(65) As String
+            Dim BookKeys(65) As String
 
             Dim b As Char() = {"@"}
             Dim chList() As String = r.Split(b)
@@ -312,8 +309,8 @@ LeaveQuickly:
                 vi = CInt(c2(0))
 
                 ' Both buckets gain one "@" per verse, which keeps text and key positions aligned.
-                i(vi - 1) = i(vi - 1) & s.Replace(R2, "") & "@"
-                j(vi - 1) = j(vi - 1) & R2 & "@"
+                BookTexts(vi - 1) = BookTexts(vi - 1) & s.Replace(R2, "") & "@"
+                BookKeys(vi - 1) = BookKeys(vi - 1) & R2 & "@"
 
             Next
 
@@ -325,11 +322,11 @@ LeaveQuickly:
             For x = 0 To 65 'perform all this code for each of the 66 books
 
                 sw = New IO.StreamWriter(filename & CStr(x) & ".bible") 'write the filename by converting x into a string
-                sw.Write(i(x)) 'write the temporary string contents
+                sw.Write(BookTexts(x)) 'write the temporary string contents
                 sw.Close() 'close the streamwriter
 
                 sw = New IO.StreamWriter(filename & CStr(x) & ".index") 'same thing for headings
-                sw.Write(j(x))
+                sw.Write(BookKeys(x))
                 sw.Close() 'close.
 
                 sw = Nothing
