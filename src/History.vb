@@ -87,8 +87,8 @@ Module History
         Catch ex As Exception
         End Try
     End Sub
-    Sub LoadVerseHistory(ByVal cmbo As ListBox)
-        cmbo.Items.Clear()
+    Sub LoadVerseHistory(ByVal lst As ListBox)
+        lst.Items.Clear()
         If HistoryVerse Is Nothing Then Exit Sub
         If HistoryVerse.Length < 1 Then Exit Sub
         Try
@@ -96,10 +96,10 @@ Module History
             ' Walks backwards so the latest verses list first; FindStringExact is a
             ' case-insensitive whole match, so only an item already listed keeps it out.
             For i = HistoryVerse.Length - 1 To 0 Step -1
-                If CStr(HistoryDate(i)) IsNot Nothing Then
-                    If CStr(HistoryDate(i)).Length > 1 Then
-                        If cmbo.FindStringExact(HistoryVerse(i)) < 0 Then
-                            cmbo.Items.Add(HistoryVerse(i))
+                If HistoryDate(i) IsNot Nothing Then
+                    If HistoryDate(i).Length > 1 Then
+                        If lst.FindStringExact(HistoryVerse(i)) < 0 Then
+                            lst.Items.Add(HistoryVerse(i))
                         End If
                     End If
                 End If

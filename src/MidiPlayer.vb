@@ -1,5 +1,4 @@
 Imports DxVBLibA
-Imports System.Exception
 Imports System.IO
 
 ''' <summary>
@@ -23,19 +22,19 @@ Public Class MidiPlayer
     Public Shared Sub LoadMidiList()
         On Error Resume Next
         If wthSettings.NoDX Then Exit Sub
-        Dim Tag As String = wthSettings.MidiFolder
+        Dim folder As String = wthSettings.MidiFolder
         ' An existing folder is used as given. Otherwise the setting is taken as relative to the
         ' startup folder and wrapped in backslashes, e.g. "midi" becomes StartupPath & "\midi\".
-        If Directory.Exists(Tag) Then
-            MidiFolder = Tag
+        If Directory.Exists(folder) Then
+            MidiFolder = folder
         Else
-            If Tag.StartsWith("\") = False Then
-                Tag = Tag.Insert(0, "\")
+            If folder.StartsWith("\") = False Then
+                folder = folder.Insert(0, "\")
             End If
-            If Tag.EndsWith("\") = False Then
-                Tag = Tag.Insert(Tag.Length, "\")
+            If folder.EndsWith("\") = False Then
+                folder = folder.Insert(folder.Length, "\")
             End If
-            MidiFolder = Application.StartupPath & Tag
+            MidiFolder = Application.StartupPath & folder
         End If
         'the music player should be initialized after this sub in order for it to work properly
         maxindex = Directory.GetFiles(MidiFolder).Length

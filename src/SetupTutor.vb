@@ -172,7 +172,6 @@ Public Class SetupTutor
             Next
             SpVoice = Nothing
             voice = Nothing
-            voice = Nothing
         End If
 
         chkInfiniteRounds.Checked = wthSettings.InfiniteRounds
@@ -368,20 +367,20 @@ Public Class SetupTutor
     'The lbl is the label that shows the color, the pic is the picture box next to the label that shows the color as well, and forecolor is true is the label's forecolor should change
     Public Function ChangeColor(ByVal lbl As Label, ByVal pic As PictureBox, ByVal forecolor As Boolean) As Color
         On Error Resume Next
-        Dim FontDialog1 As New ColorDialog
-        With FontDialog1
+        Dim cd As New ColorDialog
+        With cd
             .Color = pic.BackColor
             .AllowFullOpen = True
             .AnyColor = True
             .FullOpen = True
             If (.ShowDialog() = DialogResult.OK) Then
-                pic.BackColor = FontDialog1.Color
+                pic.BackColor = cd.Color
                 If forecolor Then
-                    lbl.ForeColor = FontDialog1.Color
+                    lbl.ForeColor = cd.Color
                 Else
-                    lbl.BackColor = FontDialog1.Color
+                    lbl.BackColor = cd.Color
                 End If
-                Return FontDialog1.Color
+                Return cd.Color
             End If
         End With
         If forecolor Then
@@ -438,7 +437,7 @@ Public Class SetupTutor
     End Sub
 
     Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
-        Dim clr As Color = ChangeColor(lblVerseListWindowColor, PictureBox5, True)
+        ChangeColor(lblVerseListWindowColor, PictureBox5, True)
     End Sub
 
     Private Sub PictureBox11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click

@@ -30,7 +30,7 @@ Friend Module SpeakLib
         If Voice Is Nothing Then
             SetupSpeech()
         End If
-        VoiceStatus = CType(Voice.Status.RunningState, SpeechRunState).ToString.ToLower
+        VoiceStatus = Voice.Status.RunningState.ToString.ToLower
     End Function
 
     Sub VoiceSpeakNULL()
