@@ -25,22 +25,21 @@ Public Class frmBible
     End Sub
     Public Sub setupTree()
         On Error Resume Next
-        Dim tNode As TreeNode
-        Dim tDub As TreeNode
-        Dim I As Integer
+        Dim bookNode As TreeNode
+        Dim chapterNode As TreeNode
         Dim L As Integer
         Dim H As Integer
         ' Books are indexed from 1, so element 0 of BooksOfBible is not added to the tree. Each
         ' book is opened with StartRead so its chapter count can be read, then closed.
         For H = 1 To UBound(CBible.BooksOfBible)
             CBible.StartRead(H)
-            tNode = New TreeNode(CBible.BooksOfBible(H))
+            bookNode = New TreeNode(CBible.BooksOfBible(H))
             For L = 1 To CBible.GetChapterBounds(H)
-                tDub = New TreeNode(CStr(L))
-                tNode.Nodes.Add(tDub)
+                chapterNode = New TreeNode(CStr(L))
+                bookNode.Nodes.Add(chapterNode)
             Next
-            treeBible.Nodes.Add(tNode)
-            tNode = Nothing
+            treeBible.Nodes.Add(bookNode)
+            bookNode = Nothing
             CBible.EndRead()
         Next
 
@@ -465,12 +464,12 @@ Public Class frmBible
 
     Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         On Error Resume Next
-        Dim cVList As String
+        Dim speech As String
         Dim i As Integer
-        Dim A As String
+        Dim ref As String
         Dim L As Integer
 
-        cVList = ""
+        speech = ""
         ' The button text holds the speaking state. The first click switches it to "Stop" and
         ' speaks; the next click stops speech and switches it back.
         If Button2.Text = "Listen" Then
@@ -501,11 +500,11 @@ Public Class frmBible
                 CBible.StartRead(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex)
                 ' The list reference uses ", " between chapter and verse, so it is only spoken and
                 ' never parsed.
-                A = CBible.BooksOfBible(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex) & " " & _
+                ref = CBible.BooksOfBible(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex) & " " & _
                     CStr(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).ChapterIndex) & _
                     ", " & CStr(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).VerseIndex)
-                cVList &= A & "    "
-                cVList &= CBible.GetVerseX(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex, _
+                speech &= ref & "    "
+                speech &= CBible.GetVerseX(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex, _
                         CVLst.vlGroup(CVLst.LastGroup).objVerse(i).ChapterIndex, _
                         CVLst.vlGroup(CVLst.LastGroup).objVerse(i).VerseIndex) & _
                         " "
@@ -514,22 +513,22 @@ Public Class frmBible
         ElseIf RadioButton2.Checked Then
             'one verse only
             CBible.StartRead(SelectedVerse(0).BookIndex)
-            A = CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " " & _
+            ref = CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " " & _
             CStr(SelectedVerse(0).ChapterIndex) & ":" & _
             CStr(SelectedVerse(0).VerseIndex)
-            ' A is parsed back into indices here, so it must keep the "book chapter:verse" form.
-            cVList &= A & " " & CBible.GetVerseX(CBible.GetBookFromRef(A, 0), CBible.GetChapterFromRef(A), CBible.GetVerseFromRef(A))
+            ' ref is parsed back into indices here, so it must keep the "book chapter:verse" form.
+            speech &= ref & " " & CBible.GetVerseX(CBible.GetBookFromRef(ref, 0), CBible.GetChapterFromRef(ref), CBible.GetVerseFromRef(ref))
             CBible.EndRead()
         ElseIf RadioButton1.Checked Then
             'one entire chapter only
             CBible.StartRead(SelectedVerse(0).BookIndex)
-            cVList &= CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " chapter " & CStr(SelectedVerse(0).ChapterIndex)
+            speech &= CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " chapter " & CStr(SelectedVerse(0).ChapterIndex)
             For L = 1 To CBible.GetVerseBounds(SelectedVerse(0).BookIndex, SelectedVerse(0).ChapterIndex)
-                cVList &= CBible.GetVerseX(SelectedVerse(0).BookIndex, SelectedVerse(0).ChapterIndex, L)
+                speech &= CBible.GetVerseX(SelectedVerse(0).BookIndex, SelectedVerse(0).ChapterIndex, L)
             Next
             CBible.EndRead()
         End If
-        Call VoiceSpeak(cVList)
+        Call VoiceSpeak(speech)
     End Sub
 
     Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
@@ -552,22 +551,19 @@ Public Class frmBible
     Public Sub DoRandomVerse()
         On Error Resume Next
         Randomize()
-        Randomize()
-        Dim iRb As Integer
-        Dim icb As Integer
-        Dim ivb As Integer
-        Dim sRef As String
+        Dim book As Integer
+        Dim chapter As Integer
+        Dim verse As Integer
         ' Rnd returns a value in [0, 1), so 1 + 65 * Rnd() lies in [1, 66) and CInt rounds it to
         ' 1..66. The two end values are each half as likely as the others; for example 0.995 gives
         ' 65.675, which rounds to 66.
-        iRb = CInt(1 + 65 * Rnd())
+        book = CInt(1 + 65 * Rnd())
         ' The same rounding applies to chapters. With 50 chapters the value lies in [1, 50) and
         ' rounds to 1..50, and a book with one chapter always gives 1.
-        icb = CInt(1 + (CBible.GetChapterBounds(iRb) - 1) * Rnd())
+        chapter = CInt(1 + (CBible.GetChapterBounds(book) - 1) * Rnd())
         ' Verses are picked the same way, from 1 to the verse count of the chosen chapter.
-        ivb = CInt(1 + (CBible.GetVerseBounds(iRb, icb) - 1) * Rnd())
-        sRef = CBible.BooksOfBible(iRb) & " " & CStr(icb) & ":" & CStr(ivb)
-        DisplayVerse(iRb, icb, ivb)
+        verse = CInt(1 + (CBible.GetVerseBounds(book, chapter) - 1) * Rnd())
+        DisplayVerse(book, chapter, verse)
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
