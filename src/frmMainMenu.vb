@@ -38,15 +38,15 @@ Public Class frmMainMenu
 ' Going back to this label builds a new FormattedVerseList, so each rerun starts from the list as
 ' it is now.
 redo:
-        Dim temp As New FormattedVerseList
-        For WW2 = 0 To CVLst.vlGroup(CVLst.LastGroup).objVerse.Length - 1
+        Dim tutorList As New FormattedVerseList
+        For i = 0 To CVLst.vlGroup(CVLst.LastGroup).objVerse.Length - 1
             ' The same VerseIndex is passed as both start and end, so each entry holds exactly one
-            ' verse. WW2 keeps its position in CVLst.
-            temp.vlGroups(temp.LastGroup).AddVerseByRef(CVLst.vlGroup(CVLst.LastGroup).objVerse(WW2).BookIndex, CVLst.vlGroup(CVLst.LastGroup).objVerse(WW2).ChapterIndex, CVLst.vlGroup(CVLst.LastGroup).objVerse(WW2).VerseIndex, CVLst.vlGroup(CVLst.LastGroup).objVerse(WW2).VerseIndex, CVLst, WW2)
+            ' verse. i keeps its position in CVLst.
+            tutorList.vlGroups(tutorList.LastGroup).AddVerseByRef(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex, CVLst.vlGroup(CVLst.LastGroup).objVerse(i).ChapterIndex, CVLst.vlGroup(CVLst.LastGroup).objVerse(i).VerseIndex, CVLst.vlGroup(CVLst.LastGroup).objVerse(i).VerseIndex, CVLst, i)
         Next
-        Dim td As New Runner
-        td.Run(Me.MdiParent, temp)
-        td = Nothing
+        Dim tutor As New Runner
+        tutor.Run(Me.MdiParent, tutorList)
+        tutor = Nothing
         Dim result As MsgBoxResult = MsgBox("The tutor is finished." & vbCrLf & "Would you like to run the tutor again?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
         If result = MsgBoxResult.Yes Then GoTo redo
     End Sub
@@ -220,24 +220,24 @@ redo:
         If VB.IsNothing(CVLst) = True Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
         If VB.IsNothing(CVLst.vlGroup) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
         If VB.IsNothing(CVLst.vlGroup(0).objVerse) Then MsgBox("Your verse list is empty." & vbCrLf & "Please add a Bible verse before starting the tutor.", MsgBoxStyle.Exclamation) : Exit Sub
-        Dim p As String
-        Dim f As String = ""
+        Dim ref As String
+        Dim speech As String = ""
         ' The button caption holds the toggle state, so renaming "Listen" changes the behaviour.
         Select Case SpeakButton.Text
             Case "Listen"
                 SpeakButton.Text = "Stop"
                 For i = 0 To CVLst.vlGroup(CVLst.LastGroup).objVerse.Length - 1
-                    p = CBible.BooksOfBible(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex) & " " & CVLst.vlGroup(CVLst.LastGroup).objVerse(i).ChapterIndex & ":" & CVLst.vlGroup(CVLst.LastGroup).objVerse(i).VerseIndex
+                    ref = CBible.BooksOfBible(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex) & " " & CVLst.vlGroup(CVLst.LastGroup).objVerse(i).ChapterIndex & ":" & CVLst.vlGroup(CVLst.LastGroup).objVerse(i).VerseIndex
                     ' Each verse adds its reference, four spaces, then its text, and all of it is
                     ' spoken as one string.
-                    f &= p & "    "
-                    CBible.StartRead(CBible.GetBookFromRef(p, 0))
-                    f &= CBible.GetVerseX(CBible.GetBookFromRef(p, 0), CBible.GetChapterFromRef(p), CBible.GetVerseFromRef(p))
+                    speech &= ref & "    "
+                    CBible.StartRead(CBible.GetBookFromRef(ref, 0))
+                    speech &= CBible.GetVerseX(CBible.GetBookFromRef(ref, 0), CBible.GetChapterFromRef(ref), CBible.GetVerseFromRef(ref))
                     ' StartRead and EndRead bracket each single lookup. With no error handler in
                     ' this method, a failure inside the loop leaves the caption at "Stop".
                     CBible.EndRead()
                 Next
-                SpeakLib.VoiceSpeak(f)
+                SpeakLib.VoiceSpeak(speech)
             Case Else
                 SpeakButton.Text = "Listen"
                 SpeakLib.VoiceSpeakNULL()
@@ -389,9 +389,9 @@ redo:
     End Sub
 
     Sub AddCustomVerse()
-        Dim xx As New frmAdd
-        If xx.ShowDialog() = DialogResult.OK Then
-            Dim strpassage As String = xx.txtPassage.Text
+        Dim addForm As New frmAdd
+        If addForm.ShowDialog() = DialogResult.OK Then
+            Dim strpassage As String = addForm.txtPassage.Text
             If strpassage Is Nothing Then Exit Sub
             ' Passages under 3 characters are dropped without a message.
             If strpassage.Length < 3 Then Exit Sub
@@ -401,7 +401,7 @@ redo:
                 Dim Vers As Integer = CBible.GetVerseFromRef(strpassage)
                 ' A reference that fails to parse throws here and the verse is skipped without a
                 ' message, but the view below is still refreshed.
-                CVLst.vlGroup(CVLst.LastGroup).AddVerseCustom(Book, Chap, Vers, xx.rtfPassageText.Text)
+                CVLst.vlGroup(CVLst.LastGroup).AddVerseCustom(Book, Chap, Vers, addForm.rtfPassageText.Text)
             Catch ex As Exception
             End Try
             CVLst.UpdateVerseListView(rtfVLst)
