@@ -14,7 +14,7 @@ Partial Class frmBible
     End Sub
     Private components As System.ComponentModel.IContainer
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents ListBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboReference As System.Windows.Forms.ComboBox
     Friend WithEvents rtfBible As System.Windows.Forms.RichTextBox
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button3 As System.Windows.Forms.Button
@@ -44,7 +44,7 @@ Partial Class frmBible
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmBible))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.rtfBible = New System.Windows.Forms.RichTextBox()
-        Me.ListBox1 = New System.Windows.Forms.ComboBox()
+        Me.cboReference = New System.Windows.Forms.ComboBox()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button3 = New System.Windows.Forms.Button()
         Me.treeBible = New System.Windows.Forms.TreeView()
@@ -84,12 +84,12 @@ Partial Class frmBible
         Me.rtfBible.Text = ""
         Me.rtfBible.ZoomFactor = 1.199854!
         '
-        'ListBox1
+        'cboReference
         '
-        Me.ListBox1.Location = New System.Drawing.Point(8, 8)
-        Me.ListBox1.Name = "ListBox1"
-        Me.ListBox1.Size = New System.Drawing.Size(216, 21)
-        Me.ListBox1.TabIndex = 2
+        Me.cboReference.Location = New System.Drawing.Point(8, 8)
+        Me.cboReference.Name = "cboReference"
+        Me.cboReference.Size = New System.Drawing.Size(216, 21)
+        Me.cboReference.TabIndex = 2
         '
         'Button1
         '
@@ -319,7 +319,7 @@ Partial Class frmBible
         Me.Controls.Add(Me.Button4)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button1)
-        Me.Controls.Add(Me.ListBox1)
+        Me.Controls.Add(Me.cboReference)
         Me.Controls.Add(Me.Panel1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False

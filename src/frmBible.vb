@@ -48,7 +48,7 @@ Public Class frmBible
         On Error Resume Next
 
         ApplyFont()
-        CBible.FillList(Me.ListBox1)
+        CBible.FillList(Me.cboReference)
 
         setupTree()
         CVLst.UpdateVerseListView(rtfVLst)
@@ -170,7 +170,7 @@ Public Class frmBible
             SelectedVerse(0).VerseIndex = verse
             ' The combo shows the position as "book chapter:verse", the form that
             ' GetChapterFromRef and GetVerseFromRef read back when Go or Enter is used.
-            Me.ListBox1.Text = CBible.BooksOfBible(book) & " " & CStr(chapter) & ":" & CStr(verse)
+            Me.cboReference.Text = CBible.BooksOfBible(book) & " " & CStr(chapter) & ":" & CStr(verse)
             CBible.EndRead()
         Catch ex As Exception
             ' Any failure is shown with its stack trace; the stored position is not updated when
@@ -179,11 +179,11 @@ Public Class frmBible
             CBible.EndRead()
         End Try
     End Sub
-    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
+    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboReference.SelectedIndexChanged
         On Error Resume Next
         Dim sRef As String
         'now get passage reference
-        sRef = ListBox1.Text
+        sRef = cboReference.Text
         'display the verse
         DisplayVerse(CBible.GetBookFromRef(sRef, SelectedVerse(0).BookIndex), CBible.GetChapterFromRef(sRef), CBible.GetVerseFromRef(sRef))
     End Sub
@@ -193,9 +193,9 @@ Public Class frmBible
         Dim pass As String
         Dim sRef As String
         Dim SList As String
-        sRef = ListBox1.GetItemText(ListBox1.SelectedItem)
+        sRef = cboReference.GetItemText(cboReference.SelectedItem)
         CBible.StartRead(CBible.GetBookFromRef(sRef, 0))
-        SList = ListBox1.Text & " " & _
+        SList = cboReference.Text & " " & _
                 CBible.GetVerseX(CBible.GetBookFromRef(sRef, 0), _
                 CBible.GetChapterFromRef(sRef), _
                 CBible.GetVerseFromRef(sRef))
@@ -205,12 +205,12 @@ Public Class frmBible
         Call VoiceSpeak(SList)
     End Sub
 
-    Private Sub ListBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox1.KeyDown
+    Private Sub ListBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboReference.KeyDown
         If e.KeyCode = Keys.Enter Then
             Try
                 Dim sRef As String
                 'now get passage reference
-                sRef = ListBox1.Text
+                sRef = cboReference.Text
                 'display the verse
                 DisplayVerse(CBible.GetBookFromRef(sRef, SelectedVerse(0).BookIndex), CBible.GetChapterFromRef(sRef), CBible.GetVerseFromRef(sRef))
             Catch ex As Exception
@@ -334,7 +334,7 @@ Public Class frmBible
 
     Private Sub cmdGoVerse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGoVerse.Click
         On Error Resume Next
-        DisplayVerse(CBible.GetBookFromRef(Me.ListBox1.Text, SelectedVerse(0).BookIndex), CBible.GetChapterFromRef(Me.ListBox1.Text), CBible.GetVerseFromRef(Me.ListBox1.Text))
+        DisplayVerse(CBible.GetBookFromRef(Me.cboReference.Text, SelectedVerse(0).BookIndex), CBible.GetChapterFromRef(Me.cboReference.Text), CBible.GetVerseFromRef(Me.cboReference.Text))
     End Sub
 
     Private Sub treeBible_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles treeBible.AfterSelect

@@ -14,10 +14,10 @@ Public Class BibleTests
     End Sub
 
     Private Function Go(ByVal f As frmBible, ByVal ref As String, ByVal button As Button) As String
-        f.ListBox1.Text = ref
+        f.cboReference.Text = ref
         f.cmdGoVerse.PerformClick()
         button.PerformClick()
-        Return f.ListBox1.Text
+        Return f.cboReference.Text
     End Function
 
     <Fact>
@@ -26,7 +26,7 @@ Public Class BibleTests
         Dim shown As String = Nothing, books As Integer, list As String = Nothing
         InBible(Sub(f)
                     books = f.treeBible.Nodes.Count
-                    f.ListBox1.Text = "John 3:16"
+                    f.cboReference.Text = "John 3:16"
                     f.cmdGoVerse.PerformClick()
                     shown = f.rtfBible.Text
                     f.Button3.PerformClick()
@@ -61,7 +61,7 @@ Public Class BibleTests
         InBible(Sub(f)
                     For i = 1 To 40
                         f.Button6.PerformClick()
-                        Dim ref = f.ListBox1.Text
+                        Dim ref = f.cboReference.Text
                         Dim b = CBible.GetBookFromRef(ref, 0)
                         CBible.StartRead(b)
                         If CBible.GetVerseX(b, CBible.GetChapterFromRef(ref), CBible.GetVerseFromRef(ref)) Is Nothing Then missing.Add(ref)
@@ -94,27 +94,27 @@ Public Class BibleTests
         Expect(Of frmBible)(Sub(f) ClickAt(f.rtfBible, "1:3  "))
         Answer("OK")
         Expect(Of frmBible)(Sub(f)
-                                shown.Add(f.ListBox1.Text)
+                                shown.Add(f.cboReference.Text)
                                 bold.Add(EndsBold(f, "the heaven and the earth."))
                                 bold.Add(EndsBold(f, "and there was light."))
-                                f.ListBox1.Text = "Ezra 1:1"
+                                f.cboReference.Text = "Ezra 1:1"
                                 f.cmdGoVerse.PerformClick()
                                 ClickAt(f.rtfBible, "Jeremiah")
                             End Sub)
         Answer("OK")
         Expect(Of frmBible)(Sub(f)
-                                shown.Add(f.ListBox1.Text)
-                                f.ListBox1.Text = "Genesis 1:1"
+                                shown.Add(f.cboReference.Text)
+                                f.cboReference.Text = "Genesis 1:1"
                                 f.cmdGoVerse.PerformClick()
                                 ClickAt(f.rtfBible, "ight.  1:4")
                             End Sub)
         Answer("OK")
         Expect(Of frmBible)(Sub(f)
-                                shown.Add(f.ListBox1.Text)
+                                shown.Add(f.cboReference.Text)
                                 ClickAt(f.rtfVLst, "(John 3:16)")
-                                shown.Add(f.ListBox1.Text)
+                                shown.Add(f.cboReference.Text)
                                 ClickAt(f.rtfVLst, "(1:10)")
-                                shown.Add(f.ListBox1.Text)
+                                shown.Add(f.cboReference.Text)
                                 f.Button4.PerformClick()
                             End Sub)
         Expect(Of frmMainMenu)(Sub(f) f.Button3.PerformClick())
@@ -128,7 +128,7 @@ Public Class BibleTests
         If RanApart(Me) Then Return
         InBible(Sub(f)
                     CVLst.vlGroup(0).AddVerseByRef(43, 3, 16)
-                    f.ListBox1.Text = "John 3:16"
+                    f.cboReference.Text = "John 3:16"
                     f.cmdGoVerse.PerformClick()
                     For Each r In {f.RadioButton2, f.RadioButton1, f.RadioButton3}
                         r.Checked = True

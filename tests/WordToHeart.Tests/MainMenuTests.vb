@@ -160,7 +160,7 @@ Public Class MainMenuTests
                                        f.Button1.PerformClick()
                                    End Sub)
         Expect(Of frmBible)(Sub(f)
-                                shown = f.ListBox1.Text
+                                shown = f.cboReference.Text
                                 Dim verse = f.rtfBible.Text.IndexOf("For God so loved")
                                 inView = f.rtfBible.ClientRectangle.Contains(f.rtfBible.GetPositionFromCharIndex(verse))
                                 f.rtfBible.Select(verse, 1)
