@@ -15,7 +15,7 @@ Public Class FormattedVerseList
         ''' Grows objVerses by one slot and points LastVerseIndex at it. A Nothing array becomes a
         ''' one-element array at index 0.
         ''' </summary>
-        Private Sub AddVerseGroup()
+        Private Sub AddVerse()
             On Error Resume Next
             If objVerses Is Nothing Then 'if there is no verse group, then create one
                 ReDim objVerses(0) 'create the array
@@ -70,7 +70,7 @@ Public Class FormattedVerseList
             End If
 
             If CreateNewVerse Then
-                AddVerseGroup()
+                AddVerse()
                 Vi = LastVerseIndex
             End If
 

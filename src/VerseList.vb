@@ -292,7 +292,7 @@ nextx2:
             Dim x As Integer
             Dim book, Chapter, Verse As Integer
             Dim c1(), c2() As Char
-            Dim ss(), vv() As String
+            Dim records(), fields() As String
             ' An empty file leaves the current list untouched.
             If s.Length <= 0 Then Exit Sub
             ' The old groups are dropped before parsing. A malformed record that reaches the Catch
@@ -304,18 +304,18 @@ nextx2:
 
             c1 = New Char() {"|"}
             c2 = New Char() {"%"}
-            ss = s.Split(c1)
+            records = s.Split(c1)
             s = Nothing
-            For Each z As String In ss
+            For Each z As String In records
                 ' Pieces that do not start with "verse:", such as the empty one before the first
                 ' '|', are ignored.
                 If z.StartsWith("verse:") Then
                     z = z.Replace("verse:", "")
-                    vv = z.Split(c2)
-                    x = CInt(vv(0))
-                    book = CInt(vv(1))
-                    Chapter = CInt(vv(2))
-                    Verse = CInt(vv(3))
+                    fields = z.Split(c2)
+                    x = CInt(fields(0))
+                    book = CInt(fields(1))
+                    Chapter = CInt(fields(2))
+                    Verse = CInt(fields(3))
                     If vlGroup(LastGroup).objVerse Is Nothing Then
                         ReDim vlGroup(LastGroup).objVerse(0)
                         ' The first record always lands in slot 0, whatever position it was saved
@@ -329,11 +329,11 @@ nextx2:
                     vlGroup(LastGroup).objVerse(x).BookIndex = book
                     vlGroup(LastGroup).objVerse(x).ChapterIndex = Chapter
                     vlGroup(LastGroup).objVerse(x).VerseIndex = Verse
-                    vlGroup(LastGroup).objVerse(x).Contents = vv(4)
+                    vlGroup(LastGroup).objVerse(x).Contents = fields(4)
                 End If
             Next
-            ss = Nothing
-            vv = Nothing
+            records = Nothing
+            fields = Nothing
             c1 = Nothing
             c2 = Nothing
             vlFilename = filename
