@@ -15,7 +15,7 @@ Public Class BibleReader
 
         Dim book As String = ""
         If CStr(bix).Length = 1 Then
-            book = "0" & CStr(bix)
+            book = "0" & bix
         Else
             book = CStr(bix)
         End If
@@ -126,7 +126,7 @@ Public Class BibleReader
         Try
             Dim book As String = ""
             If CStr(bi).Length = 1 Then
-                book = "0" & CStr(bi)
+                book = "0" & bi
             Else
                 book = CStr(bi)
             End If

@@ -10,7 +10,7 @@ Module History
     Sub InitializeHistory()
         Dim objReader As IO.StreamReader = Nothing
         Try
-            Dim info As String, arrInfo() As String, cArea() As Char
+            Dim info As String, arrInfo() As String, separator() As Char
             ' Reset first so a reload replaces the previous contents; with an empty file both
             ' arrays stay Nothing rather than zero-length.
             HistoryVerse = Nothing
@@ -21,10 +21,10 @@ Module History
             End If
             Dim FILE_NAME As String = Application.StartupPath & "\History.table"
             objReader = New IO.StreamReader(FILE_NAME)
-            cArea = (",")
+            separator = (",")
             Do While objReader.Peek() > -1
                 info = objReader.ReadLine
-                arrInfo = info.Split(cArea)
+                arrInfo = info.Split(separator)
                 If HistoryVerse Is Nothing Then
                     ReDim HistoryVerse(0)
                     ReDim HistoryDate(0)

@@ -170,7 +170,7 @@ Public Class frmBible
             SelectedVerse(0).VerseIndex = verse
             ' The combo shows the position as "book chapter:verse", the form that
             ' GetChapterFromRef and GetVerseFromRef read back when Go or Enter is used.
-            Me.cboReference.Text = CBible.BooksOfBible(book) & " " & CStr(chapter) & ":" & CStr(verse)
+            Me.cboReference.Text = CBible.BooksOfBible(book) & " " & chapter & ":" & verse
             CBible.EndRead()
         Catch ex As Exception
             ' Any failure is shown with its stack trace; the stored position is not updated when
@@ -501,8 +501,8 @@ Public Class frmBible
                 ' The list reference uses ", " between chapter and verse, so it is only spoken and
                 ' never parsed.
                 ref = CBible.BooksOfBible(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex) & " " & _
-                    CStr(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).ChapterIndex) & _
-                    ", " & CStr(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).VerseIndex)
+                    CVLst.vlGroup(CVLst.LastGroup).objVerse(i).ChapterIndex & _
+                    ", " & CVLst.vlGroup(CVLst.LastGroup).objVerse(i).VerseIndex
                 speech &= ref & "    "
                 speech &= CBible.GetVerseX(CVLst.vlGroup(CVLst.LastGroup).objVerse(i).BookIndex, _
                         CVLst.vlGroup(CVLst.LastGroup).objVerse(i).ChapterIndex, _
@@ -514,15 +514,15 @@ Public Class frmBible
             'one verse only
             CBible.StartRead(SelectedVerse(0).BookIndex)
             ref = CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " " & _
-            CStr(SelectedVerse(0).ChapterIndex) & ":" & _
-            CStr(SelectedVerse(0).VerseIndex)
+            SelectedVerse(0).ChapterIndex & ":" & _
+            SelectedVerse(0).VerseIndex
             ' ref is parsed back into indices here, so it must keep the "book chapter:verse" form.
             speech &= ref & " " & CBible.GetVerseX(CBible.GetBookFromRef(ref, 0), CBible.GetChapterFromRef(ref), CBible.GetVerseFromRef(ref))
             CBible.EndRead()
         ElseIf RadioButton1.Checked Then
             'one entire chapter only
             CBible.StartRead(SelectedVerse(0).BookIndex)
-            speech &= CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " chapter " & CStr(SelectedVerse(0).ChapterIndex)
+            speech &= CBible.BooksOfBible(SelectedVerse(0).BookIndex) & " chapter " & SelectedVerse(0).ChapterIndex
             For L = 1 To CBible.GetVerseBounds(SelectedVerse(0).BookIndex, SelectedVerse(0).ChapterIndex)
                 speech &= CBible.GetVerseX(SelectedVerse(0).BookIndex, SelectedVerse(0).ChapterIndex, L)
             Next

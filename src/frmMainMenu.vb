@@ -247,7 +247,7 @@ redo:
 
     Private Sub frmMainMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
-        rtfVLst.Font = New Font(wthSettings.VerseListFontName, CSng(wthSettings.VerseListFontSize), FontStyle.Regular)
+        rtfVLst.Font = New Font(wthSettings.VerseListFontName, wthSettings.VerseListFontSize, FontStyle.Regular)
         ' FromArgb reads each stored integer as a packed ARGB colour.
         rtfVLst.ForeColor = Color.FromArgb(wthSettings.VerseListForeColor)
         rtfVLst.BackColor = Color.FromArgb(wthSettings.VerseListBackColor)
