@@ -108,9 +108,9 @@ Module [Global]
                 If NoSpeech <> 0 Then MsgBox("Microsoft Speech was not found on your computer." & ControlChars.NewLine & "You will not be able to use the listening excercises because of this.", MsgBoxStyle.Information)
                 Dim NoDX As Integer = 0
                 Dim NumberOfRounds As Integer = 1
-                Dim InfinteRounds As Integer = 0
+                Dim InfiniteRounds As Integer = 0
                 Dim BibleFilename As String = "kjv.bible"
-                Dim FitlerOldWords As Integer = 0
+                Dim FilterOldWords As Integer = 0
                 Dim HighlightedVerseFontName As String = splash.Font.Name
                 Dim HighlightedVerseFontSize As Integer = 10
                 Dim HighlightedVerseFontStyle As Integer = 0
@@ -119,14 +119,14 @@ Module [Global]
                 Dim HighlightedVerseForeColor As Integer = Color.Black.ToArgb
                 Dim TutorRefFontForeColor As Integer = Color.White.ToArgb
                 Dim TutorScriptureFontForeColor As Integer = Color.White.ToArgb
-                Dim VerseListBackColor As Integer = Color.Black.ToArgb
-                Dim VerseListForColor As Integer = Color.White.ToArgb
+                Dim VerseListForeColor As Integer = Color.Black.ToArgb
+                Dim VerseListBackColor As Integer = Color.White.ToArgb
                 Dim VerseMarkerForeColor As Integer = Color.DarkBlue.ToArgb
                 Dim WindowBackColor As Integer = SystemColors.Control.ToArgb
                 Dim WindowForeColor As Integer = SystemColors.ControlText.ToArgb
                 Dim ImagesDir As String = "\Backdrops\"
                 Dim MidiFolder As String = "\Ambient Music\"
-                Dim opntionDefaultResolution As Integer = 1
+                Dim optionDefaultResolution As Integer = 1
                 Dim optionCustomResolution As Integer = 0
                 Dim ResolutionIndex As Integer = 1
                 Dim TutorRefFontName As String = splash.Font.Name
@@ -156,7 +156,7 @@ Module [Global]
                 ' Rows.Add fills columns by position, so the order of d must match the column
                 ' order below exactly. Both hold 48 values, and the numbered comments on the
                 ' columns mark positions 1, 10, 16, 26 and 38.
-                Dim d() As Object = New Object() {optionVoice, optionVoiceRate, optionVoiceQuality, optionPlayMidi, WordsPerSecond, WaitTime, QuizSkill, ShowTest, MusicVolume, BiggerFonts, NoSpeech, NoDX, NumberOfRounds, InfinteRounds, BibleFilename, FitlerOldWords, HighlightedVerseFontName, HighlightedVerseFontSize, HighlightedVerseFontStyle, HighlightedVerseForeColor, TutorRefFontForeColor, TutorScriptureFontForeColor, VerseListBackColor, VerseListForColor, VerseMarkerForeColor, WindowBackColor, WindowForeColor, ImagesDir, MidiFolder, opntionDefaultResolution, optionCustomResolution, ResolutionIndex, TutorRefFontName, TutorRefFontSize, TutorRefFontStyle, TutorScriptureFontName, TutorScriptureFontSize, TutorScriptureFontStyle, VerseListFontName, VerseListFontSize, VerseListFontStyle, VerseMarkerFontName, VerseMarkerFontSize, VerseMarkerFontStyle, WindowFontName, WindowFontSize, BackgroundColor, ShadowColor}
+                Dim d() As Object = New Object() {optionVoice, optionVoiceRate, optionVoiceQuality, optionPlayMidi, WordsPerSecond, WaitTime, QuizSkill, ShowTest, MusicVolume, BiggerFonts, NoSpeech, NoDX, NumberOfRounds, InfiniteRounds, BibleFilename, FilterOldWords, HighlightedVerseFontName, HighlightedVerseFontSize, HighlightedVerseFontStyle, HighlightedVerseForeColor, TutorRefFontForeColor, TutorScriptureFontForeColor, VerseListForeColor, VerseListBackColor, VerseMarkerForeColor, WindowBackColor, WindowForeColor, ImagesDir, MidiFolder, optionDefaultResolution, optionCustomResolution, ResolutionIndex, TutorRefFontName, TutorRefFontSize, TutorRefFontStyle, TutorScriptureFontName, TutorScriptureFontSize, TutorScriptureFontStyle, VerseListFontName, VerseListFontSize, VerseListFontStyle, VerseMarkerFontName, VerseMarkerFontSize, VerseMarkerFontStyle, WindowFontName, WindowFontSize, BackgroundColor, ShadowColor}
                 CfgDS.Tables.Add("Configuration_Settings")
                 ' Columns added by name alone hold strings, so every value goes into the XML as
                 ' text.
@@ -182,6 +182,8 @@ Module [Global]
                 CfgDS.Tables(0).Columns.Add("HighlightedVerseForeColor")
                 CfgDS.Tables(0).Columns.Add("TutorRefFontForeColor")
                 CfgDS.Tables(0).Columns.Add("TutorScriptureFontForeColor")
+                ' The column VerseListBackColor holds the verse list's text colour and VerseListForColor
+                ' its back colour.
                 CfgDS.Tables(0).Columns.Add("VerseListBackColor")
                 CfgDS.Tables(0).Columns.Add("VerseListForColor")
                 CfgDS.Tables(0).Columns.Add("VerseMarkerForeColor")
